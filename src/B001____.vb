@@ -15,14 +15,22 @@ Partial Public Class B001雙蓋盒frm
 
 
     ''' <summary>
-    ''' Lays out the swapped-side double-lid box. It fills the Ax/Ay vertices from SL, SW, SH,
-    ''' A_Size, B_Size, InsertSize and Yb. It draws each panel with the helpers and stores the
-    ''' crease endpoints in KLineX/KLINEY. The result is grouped as "Dstr_BoxGroup2".
+    ''' The normal double-lid box: the top lid over the first side panel, grouped as "Dstr_BoxGroup"
+    ''' with its outline "Dstr_BoxTM_Line" and creases "Dstr_Boxk_Line".
     ''' </summary>
-    Public Sub 雙插盒換邊()
+    Public Sub TwoLidBOX雙蓋盒()
+        雙插盒換邊(True)
+    End Sub
 
-        Dim BoxTopX(20) As Single
-        Dim BoxTopY(20) As Single
+    ''' <summary>
+    ''' Lays out the swapped-side double-lid box, or with Normal the normal one, whose lids are the
+    ''' other way round. It fills the Ax/Ay vertices from SL, SW, SH,
+    ''' A_Size, B_Size, InsertSize and Yb. It draws each panel with the helpers and stores the
+    ''' crease endpoints in KLineX/KLINEY. The result is grouped as "Dstr_BoxGroup2", the normal box
+    ''' as "Dstr_BoxGroup".
+    ''' </summary>
+    Public Sub 雙插盒換邊(Optional ByVal Normal As Boolean = False)
+        Dim 版 As String = If(Normal, "", "2")
 
         '且運算還是不太清楚
         Ax(1) = -MoveY
@@ -113,24 +121,7 @@ Partial Public Class B001雙蓋盒frm
         KLINEY(0) = Kline_Y(1)
         KLineX(1) = Kline_X(2)
         KLINEY(1) = Kline_Y(2)
-        If CheckBox5.Checked Then            'BOOX 上面
-            TonugLine1(Ax(7), Ay(7), SW, TonHe, TonWD, 1, "up")
-            KLineX(20) = Kline_X(1)
-            KLINEY(20) = Kline_Y(1)
-            KLineX(21) = Kline_X(2)
-            KLINEY(21) = Kline_Y(2)
-            KLineX(22) = Kline_X(3)
-            KLINEY(22) = Kline_Y(3)
-            KLineX(23) = Kline_X(4)
-            KLINEY(23) = Kline_Y(4)
-
-        Else        'BOX 上面
-
-            BoxTopX(1) = Ax(7) : BoxTopY(1) = Ay(7)
-            BoxTopX(2) = Ax(14) : BoxTopY(2) = Ay(7)
-            LineGO1(BoxTopX, BoxTopY, 1, 2, 0)
-
-        End If
+        If Normal Then 上蓋(Ax(7), Ay(7)) Else 上舌邊(Ax(7), Ay(7))
 
         'Line70=自己的左邊
         If EarRadioButton1.Checked = True Then
@@ -143,27 +134,7 @@ Partial Public Class B001雙蓋盒frm
         KLineX(3) = Kline_X(2)
         KLINEY(3) = Kline_Y(2)
 
-        '===================
-        '內裡
-        UP_lid1(Ax(20), Ay(20), SW, SH, InsertSize, TonWD, 0, Kline_X, Kline_Y)
-        ' With tongues each lid gives four crease points, otherwise two. The first lid uses 11-14
-        ' or 11-12, and the second continues at 15 or 13.
-        If CheckBox5.Checked Then
-            KLineX(11) = Kline_X(1)
-            KLINEY(11) = Kline_Y(1)
-            KLineX(12) = Kline_X(2)
-            KLINEY(12) = Kline_Y(2)
-            KLineX(13) = Kline_X(3)
-            KLINEY(13) = Kline_Y(3)
-            KLineX(14) = Kline_X(4)
-            KLINEY(14) = Kline_Y(4)
-
-        Else
-            KLineX(11) = Kline_X(1)        'LINE
-            KLINEY(11) = Kline_Y(1)
-            KLineX(12) = Kline_X(2)
-            KLINEY(12) = Kline_Y(2)
-        End If
+        If Normal Then 上舌邊(Ax(20), Ay(20)) Else 上蓋(Ax(20), Ay(20))
 
         '===================
 
@@ -176,10 +147,10 @@ Partial Public Class B001雙蓋盒frm
             PastSideNew(Ax(21), Ay(21), SL, InsertSize, "R")
         End If
 
-        ' When RadioButton6 is unchecked, the usual order is used: a top line or tongue, then a
-        ' dust flap, the lid, and a dust flap. When it is checked, the lid moves to point 24 and
-        ' the line or tongue moves to point 38.
-        If RadioButton6.Checked = False Then
+        ' The swapped box with RadioButton6 unchecked, or the normal box with it checked, takes
+        ' the usual order: a top line or tongue, then a dust flap, the lid, and a dust flap.
+        ' Otherwise the lid moves to point 24 and the line or tongue moves to point 38.
+        If RadioButton6.Checked = Normal Then
             '--BOX左---------------------------------------
             BX(1) = Ax(24) : BY(1) = Ay(24)
             BX(2) = Ax(31) : BY(2) = Ay(31)
@@ -312,28 +283,80 @@ Partial Public Class B001雙蓋盒frm
         ' group.
         sX.Curve.CopyAssign(crv)
         sX.Fill.ApplyNoFill()
-        sX.Name = "Dstr_Box2TM_Line"
+        sX.Name = "Dstr_Box" & 版 & "TM_Line"
         sX.Selected = True
         SetOutLineColor(0, sX)
 
 
-        K_Line1()
+        K_Line1(Normal)
         '-----------------
 
         '顏色被蓋到
         With Draw.ActivePage.Layers(My.Resources.尺寸台紙)
             ' Both names must already exist on the size layer for the group to hold outline and
             ' creases together.
-            Draw.ActiveDocument.CreateSelection(.SelectableShapes("Dstr_Box2k_Line"), .SelectableShapes("Dstr_Box2TM_Line"))
+            Draw.ActiveDocument.CreateSelection(.SelectableShapes("Dstr_Box" & 版 & "k_Line"), .SelectableShapes("Dstr_Box" & 版 & "TM_Line"))
         End With
 
         S1 = Draw.ActiveSelection.Group()
-        S1.Name = "Dstr_BoxGroup2"
+        S1.Name = "Dstr_BoxGroup" & 版
         With Draw.ActivePage
             ' This reactivates the size layer so later drawing lands on it.
             .Layers(My.Resources.尺寸台紙).Activate()
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' The top edge of a side panel from (x, y): the tongue with CheckBox5, its creases in KLineX 20-23,
+    ''' else a plain edge SW long.
+    ''' </summary>
+    Private Sub 上舌邊(ByVal x As Single, ByVal y As Single)
+        Dim BoxTopX(2) As Single
+        Dim BoxTopY(2) As Single
+        If CheckBox5.Checked Then            'BOOX 上面
+            TonugLine1(x, y, SW, TonHe, TonWD, 1, "up")
+            KLineX(20) = Kline_X(1)
+            KLINEY(20) = Kline_Y(1)
+            KLineX(21) = Kline_X(2)
+            KLINEY(21) = Kline_Y(2)
+            KLineX(22) = Kline_X(3)
+            KLINEY(22) = Kline_Y(3)
+            KLineX(23) = Kline_X(4)
+            KLINEY(23) = Kline_Y(4)
+
+        Else        'BOX 上面
+
+            BoxTopX(1) = x : BoxTopY(1) = y
+            BoxTopX(2) = x + SW : BoxTopY(2) = y
+            LineGO1(BoxTopX, BoxTopY, 1, 2, 0)
+
+        End If
+    End Sub
+
+    ''' <summary>The top lid over a side panel from (x, y), its creases in KLineX 11-14 (11-12 without tongue).</summary>
+    Private Sub 上蓋(ByVal x As Single, ByVal y As Single)
+        '===================
+        '內裡
+        UP_lid1(x, y, SW, SH, InsertSize, TonWD, 0, Kline_X, Kline_Y)
+        ' With tongues each lid gives four crease points, otherwise two. The first lid uses 11-14
+        ' or 11-12, and the second continues at 15 or 13.
+        If CheckBox5.Checked Then
+            KLineX(11) = Kline_X(1)
+            KLINEY(11) = Kline_Y(1)
+            KLineX(12) = Kline_X(2)
+            KLINEY(12) = Kline_Y(2)
+            KLineX(13) = Kline_X(3)
+            KLINEY(13) = Kline_Y(3)
+            KLineX(14) = Kline_X(4)
+            KLINEY(14) = Kline_Y(4)
+
+        Else
+            KLineX(11) = Kline_X(1)        'LINE
+            KLINEY(11) = Kline_Y(1)
+            KLineX(12) = Kline_X(2)
+            KLINEY(12) = Kline_Y(2)
+        End If
     End Sub
 
 End Class

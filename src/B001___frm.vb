@@ -129,6 +129,16 @@ Partial Public Class B001雙蓋盒frm
         End If
     End Sub
 
+    Private Sub 雙蓋盒frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' InitFlage stays False while the unit saved on closing is restored, so the change
+        ' handlers skip 計算 until the form is ready.
+        InitFlage = False
+        ComboBox1.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸")
+        InitFlage = True
+        ShowPicture()
+        計算()
+    End Sub
+
     Private Sub 雙蓋盒frm_FormClosing(ByVal eventSender As System.Object, _
             ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close path, including Button2, so the unit choice is always written under

@@ -5,7 +5,9 @@ Imports CorelDRAW
 ''' LineGO1, LeftRadianNew, DrawLineArta1, TonugLine, the BoxEarNew routines and InsertdowA only add
 ''' subpaths to the shared crv.
 ''' </summary>
-Module Module1
+Module mod_Module1
+    ''' <summary>The connection to CorelDRAW that OpenCorelDraw makes; every drawing goes through it.</summary>
+    Public Draw As CorelDRAW.Application
     ''' <summary>
     ''' Shared curve that LineGO1, LeftRadianNew, DrawLineArta1, TonugLine and the BoxEarNew
     ''' routines append subpaths to. The caller must assign it first, or those routines throw
@@ -1194,6 +1196,184 @@ Module Module1
         LineGO1(S, SY, 2, 3, 0)
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Gives Shape's outline the colour and width that the one-argument form gives the selection,
+    ''' by making Shape the selection first.
+    ''' </summary>
+    Public Sub SetOutLineColor(ByRef R As Short, ByVal Shape As CorelDRAW.Shape)
+        Draw.ActiveDocument.CreateSelection(Shape)
+        SetOutLineColor(R)
+    End Sub
+
+    ''' <summary>The side that UpDown names: 1 for "up" (+y), -1 for "down" (-y), else 0.</summary>
+    Private Function 上下(ByVal UpDown As String) As Single
+        Select Case UpDown
+            Case "up"
+                Return 1
+            Case "down"
+                Return -1
+        End Select
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Appends to the shared crv a tongue tw wide that stands TL beyond the edge on the UpDown side.
+    ''' (x, y) is the point TL back from the edge, as TonugLine1 hands it, so the edge lies at
+    ''' y + TL for "up" and y - TL for "down". The tip corners are rounded with radius TR, cut to
+    ''' what the tongue allows. Kline_X/Kline_Y (1)-(2) and (3)-(4) are the left and right halves of
+    ''' the fold across the tongue's base.
+    ''' </summary>
+    Sub TongueBuckle1(ByVal x As Single, ByVal y As Single, ByVal TL As Single, ByVal tw As Single, ByVal TR As Single, ByVal UpDown As String)
+        Dim d As Single = 上下(UpDown)
+        Dim Edge As Single = y + d * TL
+        Dim Tip As Single = Edge + d * TL
+        Dim R As Single = Math.Min(TR, Math.Min(TL, tw / 2))
+        With crv.CreateSubPath(x, Edge)
+            .AppendLineSegment(x, Tip - d * R, False)
+            .AppendCurveSegment2(x + R, Tip, x, Tip, x, Tip)
+            .AppendLineSegment(x + tw - R, Tip, False)
+            .AppendCurveSegment2(x + tw, Tip - d * R, x + tw, Tip, x + tw, Tip)
+            .AppendLineSegment(x + tw, Edge, False)
+        End With
+        Kline_X(1) = x : Kline_Y(1) = Edge
+        Kline_X(2) = x + tw / 2 : Kline_Y(2) = Edge
+        Kline_X(3) = x + tw / 2 : Kline_Y(3) = Edge
+        Kline_X(4) = x + tw : Kline_Y(4) = Edge
+    End Sub
+
+    ''' <summary>
+    ''' The same tongue as TongueBuckle1, made a shape of its own on the active layer; the shared
+    ''' crv is left as it was.
+    ''' </summary>
+    Function TongueBuckle(ByVal x As Single, ByVal y As Single, ByVal TL As Single, ByVal tw As Single, ByVal TR As Single, ByVal UpDown As String) As Shape
+        Dim SharedCurve As CorelDRAW.Curve = crv
+        crv = Draw.ActiveDocument.CreateCurve()
+        TongueBuckle1(x, y, TL, tw, TR, UpDown)
+        TongueBuckle = Draw.ActiveLayer.CreateLineSegment(x, y, x, y)
+        TongueBuckle.Curve.CopyAssign(crv)
+        TongueBuckle.Fill.ApplyNoFill()
+        SetOutLineColor(0)
+        crv = SharedCurve
+    End Function
+
+    ''' <summary>
+    ''' Appends to the shared crv the slot tw wide in the middle of the hinge from (x, y) to
+    ''' (x + L, y), cut B_Size deep on the UpDown side. Kline_X/Kline_Y (1)-(2) and (3)-(4) are the
+    ''' creases left and right of the slot.
+    ''' </summary>
+    Sub ToungLineHolu1(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal tw As Single, ByVal UpDown As String)
+        Dim Slot As Single = x + (L - tw) / 2
+        Dim Depth As Single = 上下(UpDown) * B_Size
+        With crv.CreateSubPath(Slot, y)
+            .AppendLineSegment(Slot, y + Depth, False)
+            .AppendLineSegment(Slot + tw, y + Depth, False)
+            .AppendLineSegment(Slot + tw, y, False)
+        End With
+        Kline_X(1) = x : Kline_Y(1) = y
+        Kline_X(2) = Slot : Kline_Y(2) = y
+        Kline_X(3) = Slot + tw : Kline_Y(3) = y
+        Kline_X(4) = x + L : Kline_Y(4) = y
+    End Sub
+
+    ''' <summary>
+    ''' Appends to the shared crv a lid W wide and H high hinged on the body edge at (x, y), with a
+    ''' tuck flap Ins deep whose top is set in Ins/2 at each end. Dir 0 runs up and to the right,
+    ''' dir 1 down and to the left. KX/KY (1)-(2) is the fold between lid and tuck flap; with
+    ''' TonWD above 0 that fold holds the tongue's slot, TonWD wide and centred, and (1)-(2) and
+    ''' (3)-(4) are the creases beside it.
+    ''' </summary>
+    Sub UP_lid1(ByVal x As Single, ByVal y As Single, ByVal W As Single, ByVal H As Single, ByVal Ins As Single, ByVal TonWD As Single, ByVal Dir As Short, ByRef KX() As Single, ByRef KY() As Single)
+        Dim s As Single = If(Dir = 0, 1, -1)
+        With crv.CreateSubPath(x, y)
+            .AppendLineSegment(x, y + s * H, False)
+            .AppendLineSegment(x + s * Ins / 2, y + s * (H + Ins), False)
+            .AppendLineSegment(x + s * (W - Ins / 2), y + s * (H + Ins), False)
+            .AppendLineSegment(x + s * W, y + s * H, False)
+            .AppendLineSegment(x + s * W, y, False)
+        End With
+        If TonWD > 0 Then
+            ToungLineHolu1(Math.Min(x, x + s * W), y + s * H, W, TonWD, If(Dir = 0, "up", "down"))
+            For i As Integer = 1 To 4
+                KX(i) = Kline_X(i) : KY(i) = Kline_Y(i)
+            Next
+        Else
+            KX(1) = x : KY(1) = y + s * H
+            KX(2) = x + s * W : KY(2) = y + s * H
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Appends to the shared crv the glue flap along the edge from (x, y) down to (x, y - L), Ins
+    ''' wide to the right ("R") or to the left ("L"), its ends slanted 0.5.
+    ''' </summary>
+    Sub PastSide(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal Ins As Single, ByVal Side As String)
+        Dim s As Single = If(Side = "L", -Ins, Ins)
+        With crv.CreateSubPath(x, y)
+            .AppendLineSegment(x + s, y - 0.5, False)
+            .AppendLineSegment(x + s, y - (L - 0.5), False)
+            .AppendLineSegment(x, y - L, False)
+        End With
+    End Sub
+
+    ''' <summary>The glue flap of PastSide, under the name B001 calls it by.</summary>
+    Sub PastSideNew(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal Ins As Single, ByVal Side As String)
+        PastSide(x, y, L, Ins, Side)
+    End Sub
+
+    ''' <summary>
+    ''' Appends to the shared crv a square tongue on the edge from (x, y) up to (x, y + L), standing
+    ''' H out: to the left for Side 2, else to the right.
+    ''' </summary>
+    Sub 左右方形舌扣(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal H As Single, ByVal Side As Short)
+        Dim s As Single = If(Side = 2, -H, H)
+        With crv.CreateSubPath(x, y)
+            .AppendLineSegment(x + s, y, False)
+            .AppendLineSegment(x + s, y + L, False)
+            .AppendLineSegment(x, y + L, False)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Appends to the shared crv a slot cut as one line of length L from (x, y): downward for Dir 0,
+    ''' else to the right. w is the slot width the caller allowed for.
+    ''' </summary>
+    Sub 單線插孔(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal w As Single, ByVal Dir As Short)
+        With crv.CreateSubPath(x, y)
+            If Dir = 0 Then .AppendLineSegment(x, y - L, False) Else .AppendLineSegment(x + L, y, False)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The window: a rectangle from (x, y) to (x + W, y + H) with roundness R on every corner, no
+    ''' fill and the cut outline, as a new shape on the active layer.
+    ''' </summary>
+    Function 圓角方框(ByVal x As Single, ByVal y As Single, ByVal W As Single, ByVal H As Single, ByVal R As Single) As Shape
+        Dim s0 As Shape = Draw.ActiveLayer.CreateRectangle(x, y, x + W, y + H, R, R, R, R)
+        s0.Fill.ApplyNoFill()
+        SetOutLineColor(0, s0)
+        Return s0
+    End Function
+
+    ''' <summary>A dimension line on the active layer from (x1, y1) to (x2, y2), its length in mm as text at (tx, ty).</summary>
+    Private Sub 尺寸線(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal tx As Single, ByVal ty As Single)
+        Dim Lx() As Single = {x1, x2}, Ly() As Single = {y1, y2}
+        LineGO(Lx, Ly, 0, 1, 1)
+        Draw.ActiveLayer.CreateArtisticText(tx, ty, Format(Math.Sqrt((x2 - x1) ^ 2 + (y2 - y1) ^ 2) * 10, "0.##"))
+    End Sub
+
+    ''' <summary>A horizontal dimension line at y + Offset from x1 to x2, its length at the middle.</summary>
+    Sub SizelineW1(ByVal x1 As Single, ByVal y As Single, ByVal x2 As Single, ByVal Offset As Single, ByVal Mode As Short)
+        尺寸線(x1, y + Offset, x2, y + Offset, (x1 + x2) / 2, y + Offset)
+    End Sub
+
+    ''' <summary>
+    ''' A vertical dimension line at x + Offset from y1 to y2, its length at the middle, or at
+    ''' y = TextAt where that is not 0.
+    ''' </summary>
+    Sub SizelineH1(ByVal y1 As Single, ByVal x As Single, ByVal y2 As Single, ByVal Offset As Single, ByVal TextAt As Single, ByVal Mode As Short)
+        尺寸線(x + Offset, y1, x + Offset, y2, x + Offset, If(TextAt <> 0, TextAt, (y1 + y2) / 2))
     End Sub
 
 End Module

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Partial Friend Class B001雙蓋盒frm
+Partial Public Class B001雙蓋盒frm
 	Inherits System.Windows.Forms.Form
 	
 	Dim InitFlage As Boolean
@@ -244,17 +244,19 @@ Partial Friend Class B001雙蓋盒frm
 	
 	''' <summary>
 	''' Builds crease endpoints CX/CY from outline points Ax/Ay and draws them; CX needs slots up to
-	''' 30, Ax up to 45 and KLineX up to 27 filled beforehand.
+	''' 30, Ax up to 45 and KLineX up to 27 filled beforehand. Normal gives the creases of the normal
+	''' box, whose top lid is hinged at Ax(7) to Ax(14).
 	''' </summary>
-	Public Sub K_Line1()
+	Public Sub K_Line1(Optional ByVal Normal As Boolean = False)
+		Dim 蓋 As Short = If(Normal, 7, 20)
 		CX(1) = Ax(2)
 		CY(1) = Ay(2) - Yb
 		CX(2) = Ax(6)
 		CY(2) = CY(1)
-		CX(3) = Ax(20)
-		CY(3) = Ay(20)
-		CX(4) = Ax(21)
-		CY(4) = Ay(21)
+		CX(3) = Ax(蓋)
+		CY(3) = Ay(蓋)
+		CX(4) = Ax(蓋) + SW
+		CY(4) = Ay(蓋)
 		CX(5) = Ax(15)
 		CY(5) = Ay(15) - Yb
 		CX(6) = Ax(19)
@@ -264,7 +266,7 @@ Partial Friend Class B001雙蓋盒frm
 		CX(8) = Ax(39)
 		CY(8) = CY(7)
 		
-		If RadioButton6.Checked = False Then
+		If RadioButton6.Checked = Normal Then
 			CX(9) = Ax(38)
 			CY(9) = Ay(38)
 			CX(10) = Ax(37)
@@ -380,7 +382,7 @@ Partial Friend Class B001雙蓋盒frm
 		
 		S1.Curve.CopyAssign(crv)
 		S1.Fill.ApplyNoFill()
-		S1.Name = "Dstr_Box2k_Line"
+		S1.Name = "Dstr_Box" & If(Normal, "", "2") & "k_Line"
 		S1.Selected = True
 		SetOutLineColor(1, S1)
 	End Sub

@@ -2,7 +2,7 @@ Public Class frm拼模
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim s1 As CorelDRAW.Shape = Draw.s
+        Dim s1 As CorelDRAW.Shape
         s1 = Draw.ActiveLayer.Shapes(1).Duplicate(0, 0)
         ' Fixed horizontal step in document units; the copy never moves vertically.
         s1.Move(65.5341, 0)

@@ -1,0 +1,64 @@
+Imports System.Threading
+Imports System.Reflection
+
+''' <summary>
+''' Runs test code on one thread of its own, as the program runs its forms on one thread, and
+''' closes the message boxes the code shows, keeping their text.
+''' </summary>
+Public Module 介面
+    Private ReadOnly 工作 As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private 執行緒 As Thread
+    ''' <summary>The text of every message box closed since the last Run began.</summary>
+    Public 訊息 As New List(Of String)
+
+    ''' <summary>Runs Body on the form thread and waits for it; its exception is thrown here.</summary>
+    Public Sub Run(ByVal Body As Action)
+        SyncLock 工作
+            If 執行緒 Is Nothing Then
+                執行緒 = New Thread(AddressOf 迴圈) With {.IsBackground = True}
+                執行緒.SetApartmentState(ApartmentState.STA)
+                執行緒.Start()
+            End If
+            Dim 錯誤 As Exception = Nothing
+            Using 完成 As New ManualResetEventSlim
+                工作.Add(Sub()
+                           訊息.Clear()
+                           Try
+                               Body()
+                           Catch ex As Exception
+                               錯誤 = ex
+                           End Try
+                           完成.Set()
+                       End Sub)
+                完成.Wait()
+            End Using
+            If 錯誤 IsNot Nothing Then Throw New Exception(錯誤.Message, 錯誤)
+        End SyncLock
+    End Sub
+
+    Private Sub 迴圈()
+        Dim 計時 As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler 計時.Tick, AddressOf 關閉訊息
+        計時.Start()
+        For Each a In 工作.GetConsumingEnumerable()
+            a()
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>Closes the open message box, if any, and keeps its text.</summary>
+    Private Sub 關閉訊息(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim 欄 = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                訊息.Add(CStr(欄.GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the form thread handle what is waiting, as a user's pause would.</summary>
+    Public Sub 等候()
+        Application.DoEvents()
+    End Sub
+End Module
