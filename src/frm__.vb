@@ -8,4 +8,9 @@ Public Class frm拼模
         s1.Move(65.5341, 0)
         s1.OrderToFront()
     End Sub
+
+    Private Sub frm拼模_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The start window hid itself to open this one, so it comes back when this one closes.
+        StarUp_frm.Show()
+    End Sub
 End Class
