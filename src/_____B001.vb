@@ -184,7 +184,7 @@ Partial Public Class B001雙蓋盒frm
 		Wid_Size = (singModel_Wd) * (Model_W) + Gap_W * (Model_W - 1) + UseCommon_distanceX
 		' Each row after the first overlaps the one before by UseCommon_distance so neighbouring
 		' lids share space; with height 21, two rows, no gap and no tongue: 42 - 5.5 = 36.5.
-		Heig_size = ((singModel_Hd) * Model_H) + Gap_W * (Model_H - 1) - UseCommon_distance * (Model_H - 1)
+		Heig_size = ((singModel_Hd) * Model_H) + Gap_H * (Model_H - 1) - UseCommon_distance * (Model_H - 1)
 		
 		' Wid_Size is kept as the longer side, so everything added to Heig_size below lands on the
 		' shorter side.

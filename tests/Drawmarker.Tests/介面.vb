@@ -62,3 +62,32 @@ Public Module 介面
         Application.DoEvents()
     End Sub
 End Module
+
+''' <summary>What the CorelDRAW stand-in holds after a drawing, read as a test needs it.</summary>
+Public Module 圖面
+    Public ReadOnly Property 台紙 As CorelDRAW.Layer
+        Get
+            Return Drawmarker.mod_Module1.Draw.ActivePage.Layers("尺寸台紙")
+        End Get
+    End Property
+
+    ''' <summary>The box groups on the layer 尺寸台紙.</summary>
+    Public Function 盒群組() As List(Of CorelDRAW.Shape)
+        Return 台紙.Shapes.List.Where(Function(s) s.Type = CorelDRAW.cdrShapeType.cdrGroupShape).ToList()
+    End Function
+
+    ''' <summary>The subpaths of the part of Group named Name.</summary>
+    Public Function 路徑(ByVal Group As CorelDRAW.Shape, ByVal Name As String) As List(Of CorelDRAW.SubPath)
+        Return Group.Children.First(Function(c) c.Name = Name).Curve.SubPaths
+    End Function
+
+    ''' <summary>True where a subpath runs straight from (x1, y1) to (x2, y2), either way.</summary>
+    Public Function 有線(ByVal Paths As List(Of CorelDRAW.SubPath), x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Boolean
+        Return Paths.Any(Function(p) p.Nodes.Count = 2 AndAlso
+            ((近(p.StartPoint, x1, y1) AndAlso 近(p.EndPoint, x2, y2)) OrElse (近(p.StartPoint, x2, y2) AndAlso 近(p.EndPoint, x1, y1))))
+    End Function
+
+    Public Function 近(ByVal n As CorelDRAW.Node, x As Double, y As Double) As Boolean
+        Return Math.Abs(n.X - x) < 0.001 AndAlso Math.Abs(n.Y - y) < 0.001
+    End Function
+End Module
