@@ -257,7 +257,7 @@ Public Class B005上掀式黏貼盒frm
         KLineX(11) = Kline_X(3) : KLiney(11) = Kline_Y(3)
         KLineX(12) = Kline_X(4) : KLiney(12) = Kline_Y(4)
 
-        ToungLineHolu1(Ax(14), Ay(14), Prof_Width, Tongue_width, "down")
+        ToungLineHolu1(Ax(19), Ay(19), Prof_Width, Tongue_width, "down")
         KLineX(13) = Kline_X(1) : KLiney(13) = Kline_Y(1)
         KLineX(14) = Kline_X(2) : KLiney(14) = Kline_Y(2)
         KLineX(15) = Kline_X(3) : KLiney(15) = Kline_Y(3)
@@ -415,7 +415,7 @@ Public Class B005上掀式黏貼盒frm
         ' tenths digit rounds up, so 1000 over 6 gives 166.7 and then 167.
         paperSum = (Format(AppraiseNumber / CInt(Model_W * Model_H), "#######.#"))   '開數
         If (paperSum * 10) Mod 10 <> 0 Then    '有正負數頭制,只取整數小數第一位數
-            paperSum = paperSum - ((paperSum * 10) Mod 10 / 10) + 1
+            paperSum = paperSum - ((paperSum * 10) Mod 10) / 10 + 1
         End If
         ' This shows the sheets left over past whole reams of 500. For 1167 sheets it shows 167
         ' here and 2 in labLin.

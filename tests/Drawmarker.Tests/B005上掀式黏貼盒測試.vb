@@ -1,0 +1,79 @@
+Imports Drawmarker.My
+
+Public Class B005上掀式黏貼盒測試
+    ''' <summary>Opens the form with its defaults (base 100 x 60, lid panel 30, lid flap 20, tongue 10 x 20 mm, 2 x 2), then Body.</summary>
+    Private Sub 用表(ByVal Body As Action(Of Drawmarker.B005上掀式黏貼盒frm))
+        介面.Run(Sub()
+                   Dim 表 = MyProject.Forms.B005上掀式黏貼盒frm
+                   Try
+                       表.Show()
+                       表.ComboBox1.Text = "公分"
+                       Body(表)
+                   Finally
+                       表.Close()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 計算依單位填出紙張大小與張數()
+        用表(Sub(表)
+                表.txtAppraiseNumber.Text = "1001"
+                Assert.Equal({"42.3", "38.3"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
+                Assert.Equal({"251", "0"}, {表.labPaper.Text, 表.labLin.Text})
+                表.ComboBox1.Text = "吋" : 表.txtAppraiseNumber.Text = "2001"
+                Assert.Equal({"16.654", "15.079"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
+                Assert.Equal({"1", "1"}, {表.labPaper.Text, 表.labLin.Text})
+                表.ComboBox1.Text = "寸" : 表.CheckBox18.Checked = False
+                Assert.False(表.TextBox5.Enabled)
+                Assert.Equal({"13.959", "12.639"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 開始畫出盒子並拼版()
+        用表(Sub(表)
+                表.Button1.PerformClick()
+                Dim 頁 = Drawmarker.mod_Module1.Draw.ActiveDocument.MasterPage
+                Assert.Equal({42.3, 38.3}, {Math.Round(頁.SizeWidth, 3), Math.Round(頁.SizeHeight, 3)})
+                Assert.Contains(台紙.Shapes.List, Function(s) s.Type = CorelDRAW.cdrShapeType.cdrTextShape)
+                ' Boxes 20 x 20; the second row is turned and sits 1 further left, 20 + 0.3 - 4 up.
+                Dim 位置 = 盒群組().Select(Function(g) g.Bounds()).Select(Function(b) $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}").OrderBy(Function(s) s)
+                Assert.Equal({"0.5,16.8,20,20", "1.5,0.5,20,20", "20.8,16.8,20,20", "21.8,0.5,20,20"}, 位置)
+                Dim 原 = 台紙.Shapes("Dstr_BoxGroup")
+                Assert.Equal({"Dstr_Boxk_Line", "Dstr_BoxTM_Line"}, 原.Children.Select(Function(c) c.Name))
+                ' Four corner arcs and the four tongue tips are the only curved segments.
+                Assert.Equal(8, 路徑(原, "Dstr_BoxTM_Line").Sum(Function(p) p.Nodes.Where(Function(n) n.Controls IsNot Nothing).Count()))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 舌扣向外並有兩道摺線()
+        用表(Sub(表)
+                表.Button1.PerformClick()
+                Dim 原 = 台紙.Shapes("Dstr_BoxGroup")
+                Dim 外 = 路徑(原, "Dstr_BoxTM_Line"), 摺 = 路徑(原, "Dstr_Boxk_Line")
+                ' The left panel spans y 5.5 to 15.5; its top tongue stands up to 16.5, its bottom
+                ' one down to 4.5, each with the fold across its base as two creases.
+                For Each 邊 In {(15.5, 16.5), (5.5, 4.5)}
+                    Assert.Contains(外, Function(p) 近(p.StartPoint, 5.5, 邊.Item1) AndAlso 近(p.EndPoint, 7.5, 邊.Item1) AndAlso p.Nodes.Any(Function(n) 近(n, 6.5, 邊.Item2)))
+                    Assert.True(有線(摺, 5.5, 邊.Item1, 6.5, 邊.Item1) And 有線(摺, 6.5, 邊.Item1, 7.5, 邊.Item1))
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 插槽在摺線中間兩側有摺線()
+        用表(Sub(表)
+                表.Button1.PerformClick()
+                Dim 原 = 台紙.Shapes("Dstr_BoxGroup")
+                Dim 外 = 路徑(原, "Dstr_BoxTM_Line"), 摺 = 路徑(原, "Dstr_Boxk_Line")
+                ' The lids hinge from x 12.5 to 18.5 at y 18.5 and 2.5; the 20 mm slot sits in the
+                ' middle, cut 0.2 into the lid flap.
+                For Each 邊 In {(18.5, 18.7), (2.5, 2.3)}
+                    Assert.Contains(外, Function(p) 近(p.StartPoint, 14.5, 邊.Item1) AndAlso 近(p.Nodes(1), 14.5, 邊.Item2) AndAlso 近(p.Nodes(2), 16.5, 邊.Item2) AndAlso 近(p.EndPoint, 16.5, 邊.Item1))
+                    Assert.True(有線(摺, 12.5, 邊.Item1, 14.5, 邊.Item1) And 有線(摺, 16.5, 邊.Item1, 18.5, 邊.Item1))
+                Next
+            End Sub)
+    End Sub
+End Class
