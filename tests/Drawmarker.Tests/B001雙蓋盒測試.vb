@@ -1,19 +1,12 @@
 Imports Drawmarker.My
 
 Public Class B001雙蓋盒測試
-    ''' <summary>Opens the form with its defaults (box 100 x 60 x 30 mm, 2 x 2), lets Setup change it and closes it after Body.</summary>
+    ''' <summary>Opens the form with its defaults (box 100 x 60 x 30 mm, 2 x 2), lets Setup change them, then Body.</summary>
     Private Sub 用表(ByVal Setup As Action(Of Drawmarker.B001雙蓋盒frm), ByVal Body As Action(Of Drawmarker.B001雙蓋盒frm))
-        介面.Run(Sub()
-                   Dim 表 = MyProject.Forms.B001雙蓋盒frm
-                   Try
-                       表.Show()
-                       表.ComboBox1.Text = "公分"
-                       Setup(表)
-                       Body(表)
-                   Finally
-                       表.Close()
-                   End Try
-               End Sub)
+        介面.用表(Function() MyProject.Forms.B001雙蓋盒frm, Sub(表)
+                                                       Setup(表)
+                                                       Body(表)
+                                                   End Sub)
     End Sub
 
     Private Sub 開始(ByVal Setup As Action(Of Drawmarker.B001雙蓋盒frm), ByVal Body As Action(Of Drawmarker.B001雙蓋盒frm))
@@ -41,13 +34,12 @@ Public Class B001雙蓋盒測試
     Public Sub 開始畫出盒子並拼版()
         開始(Sub(表) 表.txtGap_H.Text = "5",
             Sub(表)
-                Dim 頁 = Drawmarker.mod_Module1.Draw.ActiveDocument.MasterPage
-                Assert.Equal({40.3, 35.5}, {Math.Round(頁.SizeWidth, 3), Math.Round(頁.SizeHeight, 3)})
+                Assert.Equal({40.3, 35.5}, 頁面())
                 Assert.Contains(台紙.Shapes.List, Function(s) s.Text = "100 X 60 X 30mm  紙大: 40.3 X 35.5公分")
                 Dim 盒 = 盒群組()
                 Assert.Equal(4, 盒.Count)
                 ' Each box is 19.5 wide and 19 high; columns 19.5 + 0.3 apart, rows 19 + 0.5 - 4.5 apart.
-                Dim 位置 = 盒.Select(Function(g) g.Bounds()).Select(Function(b) $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}").OrderBy(Function(s) s)
+                Dim 位置 = 盒位置()
                 Assert.Equal({"0.5,0.5,19.5,19", "0.5,15.5,19.5,19", "20.3,0.5,19.5,19", "20.3,15.5,19.5,19"}, 位置)
                 Dim 原 = 台紙.Shapes("Dstr_BoxGroup")
                 Assert.Equal({"Dstr_Boxk_Line", "Dstr_BoxTM_Line"}, 原.Children.Select(Function(c) c.Name))
@@ -128,9 +120,8 @@ Public Class B001雙蓋盒測試
                 表.TextBox1.Text = "200" : 表.txtModel_W.Text = "1"
             End Sub,
             Sub(表)
-                Dim 頁 = Drawmarker.mod_Module1.Draw.ActiveDocument.MasterPage
                 ' Rows 29 high overlap by 4.5: 29 * 2 + 0.3 - 4.5 = 53.8 becomes the width.
-                Assert.Equal({54.8, 21}, {Math.Round(頁.SizeWidth, 3), Math.Round(頁.SizeHeight, 3)})
+                Assert.Equal({54.8, 21}, 頁面())
                 Dim 盒 = 盒群組().Select(Function(g) g.Bounds()).OrderBy(Function(b) b(0)).ToList()
                 Assert.Equal(2, 盒.Count)
                 For Each b In 盒

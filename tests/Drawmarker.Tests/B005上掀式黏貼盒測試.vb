@@ -3,16 +3,7 @@ Imports Drawmarker.My
 Public Class B005上掀式黏貼盒測試
     ''' <summary>Opens the form with its defaults (base 100 x 60, lid panel 30, lid flap 20, tongue 10 x 20 mm, 2 x 2), then Body.</summary>
     Private Sub 用表(ByVal Body As Action(Of Drawmarker.B005上掀式黏貼盒frm))
-        介面.Run(Sub()
-                   Dim 表 = MyProject.Forms.B005上掀式黏貼盒frm
-                   Try
-                       表.Show()
-                       表.ComboBox1.Text = "公分"
-                       Body(表)
-                   Finally
-                       表.Close()
-                   End Try
-               End Sub)
+        介面.用表(Function() MyProject.Forms.B005上掀式黏貼盒frm, Body)
     End Sub
 
     <Fact>
@@ -34,11 +25,10 @@ Public Class B005上掀式黏貼盒測試
     Public Sub 開始畫出盒子並拼版()
         用表(Sub(表)
                 表.Button1.PerformClick()
-                Dim 頁 = Drawmarker.mod_Module1.Draw.ActiveDocument.MasterPage
-                Assert.Equal({42.3, 38.3}, {Math.Round(頁.SizeWidth, 3), Math.Round(頁.SizeHeight, 3)})
+                Assert.Equal({42.3, 38.3}, 頁面())
                 Assert.Contains(台紙.Shapes.List, Function(s) s.Type = CorelDRAW.cdrShapeType.cdrTextShape)
                 ' Boxes 20 x 20; the second row is turned and sits 1 further left, 20 + 0.3 - 4 up.
-                Dim 位置 = 盒群組().Select(Function(g) g.Bounds()).Select(Function(b) $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}").OrderBy(Function(s) s)
+                Dim 位置 = 盒位置()
                 Assert.Equal({"0.5,16.8,20,20", "1.5,0.5,20,20", "20.8,16.8,20,20", "21.8,0.5,20,20"}, 位置)
                 Dim 原 = 台紙.Shapes("Dstr_BoxGroup")
                 Assert.Equal({"Dstr_Boxk_Line", "Dstr_BoxTM_Line"}, 原.Children.Select(Function(c) c.Name))

@@ -57,9 +57,21 @@ Public Module 介面
         Next
     End Sub
 
-    ''' <summary>Lets the form thread handle what is waiting, as a user's pause would.</summary>
-    Public Sub 等候()
-        Application.DoEvents()
+    ''' <summary>
+    ''' Shows the form Open gives on the form thread with its unit set to 公分, runs Body on it and
+    ''' closes it whatever happens.
+    ''' </summary>
+    Public Sub 用表(Of T As Form)(ByVal Open As Func(Of T), ByVal Body As Action(Of T))
+        Run(Sub()
+                Dim 表 = Open()
+                Try
+                    表.Show()
+                    表.Controls.Find("ComboBox1", True)(0).Text = "公分"
+                    Body(表)
+                Finally
+                    表.Close()
+                End Try
+            End Sub)
     End Sub
 End Module
 
@@ -74,6 +86,17 @@ Public Module 圖面
     ''' <summary>The box groups on the layer 尺寸台紙.</summary>
     Public Function 盒群組() As List(Of CorelDRAW.Shape)
         Return 台紙.Shapes.List.Where(Function(s) s.Type = CorelDRAW.cdrShapeType.cdrGroupShape).ToList()
+    End Function
+
+    ''' <summary>Each box group's left, bottom, width and height, in order.</summary>
+    Public Function 盒位置() As IEnumerable(Of String)
+        Return 盒群組().Select(Function(g) g.Bounds()).Select(Function(b) $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}").OrderBy(Function(s) s)
+    End Function
+
+    ''' <summary>The page's width and height.</summary>
+    Public Function 頁面() As Double()
+        Dim 頁 = Drawmarker.mod_Module1.Draw.ActiveDocument.MasterPage
+        Return {Math.Round(頁.SizeWidth, 3), Math.Round(頁.SizeHeight, 3)}
     End Function
 
     ''' <summary>The subpaths of the part of Group named Name.</summary>
