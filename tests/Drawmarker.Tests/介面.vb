@@ -1,6 +1,9 @@
 Imports System.Threading
 Imports System.Reflection
 
+' The tests share one CorelDRAW connection and its active document, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one thread of its own, as the program runs its forms on one thread, and
 ''' closes the message boxes the code shows, keeping their text.
@@ -58,7 +61,7 @@ Public Module 介面
     End Sub
 
     ''' <summary>
-    ''' Shows the form Open gives on the form thread with its unit set to 公分, runs Body on it and
+    ''' Shows the form Open gives on the form thread, its unit (if it has one) set to 公分, runs Body on it and
     ''' closes it whatever happens.
     ''' </summary>
     Public Sub 用表(Of T As Form)(ByVal Open As Func(Of T), ByVal Body As Action(Of T))
@@ -66,7 +69,9 @@ Public Module 介面
                 Dim 表 = Open()
                 Try
                     表.Show()
-                    表.Controls.Find("ComboBox1", True)(0).Text = "公分"
+                    For Each 單位 In 表.Controls.Find("ComboBox1", True)
+                        單位.Text = "公分"
+                    Next
                     Body(表)
                 Finally
                     表.Close()
