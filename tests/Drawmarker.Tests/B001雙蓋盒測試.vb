@@ -31,6 +31,18 @@ Public Class B001雙蓋盒測試
     End Sub
 
     <Fact>
+    Public Sub 單位在關閉時存下並在開啟時讀回()
+        用表(Sub(表) 表.ComboBox1.Text = "吋", Sub(表) Return)
+        介面.Run(Sub()
+                   Dim 表 = MyProject.Forms.B001雙蓋盒frm
+                   表.Show()
+                   Assert.Equal("吋", 表.ComboBox1.Text)
+                   Assert.Equal("15.866", 表.LabPaperWd.Text)
+                   表.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 開始畫出盒子並拼版()
         開始(Sub(表) 表.txtGap_H.Text = "5",
             Sub(表)
