@@ -2,6 +2,7 @@ Public Class frm拼模
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If OpenCorelDraw() = False Then Exit Sub
         Dim s1 As CorelDRAW.Shape
         s1 = Draw.ActiveLayer.Shapes(1).Duplicate(0, 0)
         ' Fixed horizontal step in document units; the copy never moves vertically.
