@@ -73,7 +73,7 @@ Public Class B005上掀式黏貼盒frm
             If X = 1 Then
                 MY = 0
             Else
-                MY = MY + singModel_Hd + Gap_W - UseCommon_distance
+                MY = MY + singModel_Hd + Gap_H - UseCommon_distance
             End If
             MX = 0
             If X Mod 2 = 0 Then
@@ -124,7 +124,7 @@ Public Class B005上掀式黏貼盒frm
         MY = 0
         For X = 1 To Model_H     'col
             If X > 1 Then
-                MY = MY + singModel_Hd + Gap_W - UseCommon_distance
+                MY = MY + singModel_Hd + Gap_H - UseCommon_distance
             Else
                 MY = 0
             End If
@@ -143,7 +143,7 @@ Public Class B005上掀式黏貼盒frm
                     ' run along Y.
                     s2.Move(MY, MX)
                 Else
-                    MX = MX + SingModel_Wd + Gap_H
+                    MX = MX + SingModel_Wd + Gap_W
                     s2 = Draw.ActivePage.Layers("尺寸台紙").Shapes("Dstr_BoxGroup").Duplicate
                     s2.Name = "Dstr_BoxGroup" & Y
                     If X Mod 2 = 0 Then

@@ -467,7 +467,7 @@ Public Class B009袖套frm
             Else
                 ' In the turned layout, columns advance in Y by the model width and rows advance
                 ' in X by the model height.
-                TmY1 = TmY1 + SingModel_Wd - UseCommon_distance + Gap_H
+                TmY1 = TmY1 + SingModel_Wd - UseCommon_distance + Gap_W
             End If
             If I2 = 1 Then
                 TmX1 = 0
@@ -486,7 +486,7 @@ Public Class B009袖套frm
                         If I2 = 1 Then
                             TmX1 = 0
                         Else
-                            TmX1 = TmX1 + singModel_Hd + Gap_W
+                            TmX1 = TmX1 + singModel_Hd + Gap_H
                         End If
                         S2.Move(TmX1, TmY1)
                     End If
@@ -497,7 +497,7 @@ Public Class B009袖套frm
                         S2 = draw.ActivePage.Layers.Item("尺寸台紙").Shapes.Item("Dstr_BoxGroup").Duplicate(0, 0)
                     End If
                     S2.Name = "Dstr_BoxGroup" & I2
-                    TmX1 = TmX1 + singModel_Hd + Gap_W
+                    TmX1 = TmX1 + singModel_Hd + Gap_H
                     S2.Move(TmX1, TmY1)
                 End If
             Next I2

@@ -176,11 +176,11 @@ Public Class 開窗蓋盒frm
         ' of their widths.
         SingModel_Wd = H3 + H2 + SW + SH + W1 + H1 + W2 + InsertSize
         singModel_Hd = (SH + InsertSize) * 2 + SL
-        Wid_Size = SingModel_Wd * Model_W + Gap_H * (Model_W - 1)
+        Wid_Size = SingModel_Wd * Model_W + Gap_W * (Model_W - 1)
         ' Each extra row overlaps the one above by UseCommon_distance. For example, SH 5 and SL 20
         ' give InsertSize 1.5, a row height of 46 and an overlap of 6.5. Two rows with no gap then
         ' need 85.5.
-        Heig_size = singModel_Hd * Model_H + Gap_W * (Model_H - 1) - UseCommon_distance * (Model_H - 1)
+        Heig_size = singModel_Hd * Model_H + Gap_H * (Model_H - 1) - UseCommon_distance * (Model_H - 1)
 
         ' The longer side always becomes the width. TurnTo_Flage then makes the draw step use the
         ' rotated layout.

@@ -95,7 +95,18 @@ Public Module 圖面
 
     ''' <summary>Each box group's left, bottom, width and height, in order.</summary>
     Public Function 盒位置() As IEnumerable(Of String)
-        Return 盒群組().Select(Function(g) g.Bounds()).Select(Function(b) $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}").OrderBy(Function(s) s)
+        Return 盒群組().Select(Function(g) 位置(g.Bounds())).OrderBy(Function(s) s)
+    End Function
+
+    Private Function 位置(ByVal b As Double()) As String
+        Return $"{b(0):0.##},{b(1):0.##},{b(2) - b(0):0.##},{b(3) - b(1):0.##}"
+    End Function
+
+    ''' <summary>The box groups that pass an edge of the page, each as 盒位置 gives it.</summary>
+    Public Function 出頁盒() As List(Of String)
+        Dim 頁 = 頁面()
+        Return 盒群組().Select(Function(g) g.Bounds()).Where(Function(b) b(0) < -0.001 OrElse b(1) < -0.001 OrElse b(2) > 頁(0) + 0.001 OrElse b(3) > 頁(1) + 0.001).
+            Select(AddressOf 位置).ToList()
     End Function
 
     ''' <summary>The page's width and height.</summary>
