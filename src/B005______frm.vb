@@ -51,7 +51,7 @@ Public Class B005上掀式黏貼盒frm
             DOC1.MasterPage.SetSize(wid_size, heig_size)
 
             Draw.ActivePage.Layers(My.Resources.尺寸台紙).Activate
-            UsersName(0.3, -1, (SL * 10) & " X " & (SW * 10) & " X " & (SH * 10) & "mm  紙大: " & Val(LabPaperWd.Text) & " X " & Val(LabPaperHd.Text) & ComboBox1.Text)
+            UsersName(0.3, -1, (Prof_Height * 10) & " X " & (Prof_Width * 10) & " X " & (Prof_Dh * 10) & "mm  紙大: " & Val(LabPaperWd.Text) & " X " & Val(LabPaperHd.Text) & ComboBox1.Text)
 
             上掀式黏貼盒()                         '主要繪圖副程式
             ' Both layouts look up the group named Dstr_BoxGroup that 上掀式黏貼盒 has just built.
@@ -130,7 +130,9 @@ Public Class B005上掀式黏貼盒frm
             End If
             MX = 0
             For Z = 1 To Model_W   'row
-                If Z = 1 Then
+                If X = 1 And Z = 1 Then
+                    ' The first box of the first row is the turned template itself.
+                ElseIf Z = 1 Then
                     If X Mod 2 = 0 Then
                         MX = MX - (Prof_Dh - Prof_Gh)
                     End If

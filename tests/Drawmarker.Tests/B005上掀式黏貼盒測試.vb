@@ -66,4 +66,29 @@ Public Class B005上掀式黏貼盒測試
                 Next
             End Sub)
     End Sub
+
+    ''' <summary>Opens the form with 下襯紙長 Length mm, the rest as it opens, runs 開始, then Body.</summary>
+    Private Sub 開始(ByVal Length As String, ByVal Body As Action)
+        用表(Sub(表)
+                表.TextBox1.Text = Length
+                表.Button1.PerformClick()
+                Body()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 標題寫出本表的尺寸()
+        開始("120", Sub() Assert.Contains(台紙.Shapes.List, Function(s) s.Text = "120 X 60 X 30mm  紙大: 42.3 X 42.3公分"))
+    End Sub
+
+    <Fact>
+    Public Sub 紙張轉向時轉向拼版()
+        開始("300", Sub()
+                      ' The template, turned, stays as the first box; the other three are its copies.
+                      ' Rows 40 - 4 + 0.3 apart along x, boxes 20 + 0.3 apart along y, every other
+                      ' row turned and 1 lower.
+                      Assert.Equal({77.3, 43.3}, 頁面())
+                      Assert.Equal({"0.5,1.5,40,20", "0.5,21.8,40,20", "36.8,0.5,40,20", "36.8,20.8,40,20"}, 盒位置())
+                  End Sub)
+    End Sub
 End Class
