@@ -75,7 +75,7 @@ Partial Public Class B001雙蓋盒frm
         Ay(25) = Ay(24) - SH  'H1
         Ax(27) = Ax(25) - InsertSize / 2
         Ay(27) = Ay(25) - InsertSize
-        Ax(28) = Ax(27) - (SW - InsertSize / 2)
+        Ax(28) = Ax(25) - (SW - InsertSize / 2)
         Ay(28) = Ay(27)
         Ax(30) = Ax(25) - SW
         Ay(30) = Ay(25)
@@ -261,7 +261,7 @@ Partial Public Class B001雙蓋盒frm
             If EarRadioButton1.Checked = True Then
                 BoxEarNew1(Ax(38), Ay(38), EarSize, SH, A_Size, B_Size, 3, 1)
             Else
-                BoxEarNew2(Ax(38), Ay(38), EarSize, SH, A_Size, B_Size, 3, 0)
+                BoxEarNew2(Ax(38), Ay(38), EarSize, SH, A_Size, B_Size, 3, 1)
             End If
             KLineX(6) = Kline_X(1)
             KLINEY(6) = Kline_Y(1)

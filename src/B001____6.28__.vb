@@ -245,7 +245,7 @@ Partial Public Class B001雙蓋盒frm
         End If
 
         If CheckBox5.Checked Then
-            TonMoveSize = TextBox5.Text / 10
+            TonMoveSize = Val(TextBox5.Text) / 10
         Else
             TonMoveSize = 0
         End If
@@ -254,7 +254,7 @@ Partial Public Class B001雙蓋盒frm
         Wid_Size = ((SH + SW) * 2 + InsertSize) * Model_W + Gap_W * (Model_W - 1) + Paper_Gap * 2 + CoveMoveSize
         '盒子高= (蓋舌高 + 蓋子長 +蓋子高	)*幾折 + 咬口量
 
-        Heig_size = ((SH + InsertSize) * 2 + SL) * Model_H + Gap_H * (Model_H - 1) - UseCommon_distance * ((Model_H - Model_H Mod 2) / 2) + Grip_Size + TonMoveSize
+        Heig_size = ((SH + InsertSize) * 2 + SL) * Model_H + Gap_H * (Model_H - 1) - UseCommon_distance * (Model_H - 1) + Grip_Size + TonMoveSize
 
         TurnTo_Flage = False
 
@@ -262,8 +262,8 @@ Partial Public Class B001雙蓋盒frm
         ' onto the height.
         If Heig_size > Wid_Size Then
             Heig_size = (((SH + SW) * 2) + InsertSize) * Model_W + Gap_W * (Model_W - 1) + Paper_Gap * 2 + CoveMoveSize + Grip_Size
-            ' The turned width takes off the shared edge between every pair of rows (Model_H - 1
-            ' times), but the unturned height takes it off only floor(Model_H / 2) times.
+            ' The turned width, like the unturned height, takes off the shared edge between every
+            ' pair of rows (Model_H - 1 times).
             Wid_Size = ((SH + InsertSize) * 2 + SL) * Model_H + Gap_H * (Model_H - 1) - UseCommon_distance * (Model_H - 1) + Paper_Gap * 2 + TonMoveSize
             TurnTo_Flage = True
         End If
@@ -285,13 +285,12 @@ Partial Public Class B001雙蓋盒frm
 		If PastLeft_Check.Checked = True Then MoveY = -(InsertSize) - Paper_Gap Else MoveY = -(Paper_Gap)
         '並數-第幾折=總套數/(幾折*並數)
         Dim temp As Double
-        ' Sheets needed = order / boxes per sheet, kept to one decimal place, so a fraction under
-        ' 0.05 is lost.
-        temp = Format(AppraiseNumber / (Model_W * Model_H), "#######.#")
+        ' Sheets needed = order / boxes per sheet.
+        temp = AppraiseNumber / (Model_W * Model_H)
 
         ' Any remaining fraction rounds up to the next whole sheet, e.g. 1000 / (3 * 2) = 166.7
         ' gives 167.
-        If temp * 10 Mod 10 <> 0 Then temp = temp - (temp * 10 Mod 10) / 10 + 1
+        If temp * 10 Mod 10 <> 0 Then temp = Int(temp) + 1
 
         ' Sheets are split into blocks of 500 and a remainder, e.g. 1234 shows 234 in LabPaper and
         ' 2 in labLin.

@@ -133,7 +133,7 @@ Partial Public Class B001雙蓋盒frm
         ' InitFlage stays False while the unit saved on closing is restored, so the change
         ' handlers skip 計算 until the form is ready.
         InitFlage = False
-        ComboBox1.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸")
+        ComboBox1.Text = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸"), "寸")
         InitFlage = True
         ShowPicture()
         計算()
@@ -186,7 +186,7 @@ Partial Public Class B001雙蓋盒frm
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Cursor = Cursors.WaitCursor    '將滑鼠變成RUN
-        If OpenCorelDraw() = False Then Return
+        If OpenCorelDraw() = False Then Cursor = Cursors.Default : Return
         Me.WindowState = FormWindowState.Minimized
 
         計算()

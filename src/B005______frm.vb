@@ -26,9 +26,9 @@ Public Class B005上掀式黏貼盒frm
     Private Sub 上掀式黏貼盒frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' InitFlage stays False while loading so that the text-change handlers skip 計算.
         InitFlage = False
-        ' If the DrawMaker key itself is absent, GetValue returns Nothing rather than "寸". The key
+        ' If the DrawMaker key itself is absent, GetValue returns Nothing, and 寸 is taken. The key
         ' is written when the form closes.
-        ComboBox1.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸")
+        ComboBox1.Text = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸"), "寸")
         TitlePictureBox.Image = StarUp_frm.TitlePicture.Image
 
         InitFlage = True
@@ -413,11 +413,11 @@ Public Class B005上掀式黏貼盒frm
         End Select
 
         Dim paperSum As Double
-        ' Sheets are the order quantity over boxes per sheet, kept to one decimal. A nonzero
-        ' tenths digit rounds up, so 1000 over 6 gives 166.7 and then 167.
-        paperSum = (Format(AppraiseNumber / CInt(Model_W * Model_H), "#######.#"))   '開數
+        ' Sheets are the order quantity over boxes per sheet. Any fraction rounds up, so 1000
+        ' over 6 gives 166.67 and then 167.
+        paperSum = AppraiseNumber / CInt(Model_W * Model_H)   '開數
         If (paperSum * 10) Mod 10 <> 0 Then    '有正負數頭制,只取整數小數第一位數
-            paperSum = paperSum - ((paperSum * 10) Mod 10) / 10 + 1
+            paperSum = Int(paperSum) + 1
         End If
         ' This shows the sheets left over past whole reams of 500. For 1167 sheets it shows 167
         ' here and 2 in labLin.
@@ -468,7 +468,7 @@ Public Class B005上掀式黏貼盒frm
         DOC1.Pages(1).CreateLayer(My.Resources.尺寸台紙)
     End Sub
 
-    Private Sub txtPaper_Gap_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPaper_Gap.TextChanged, txtModel_H.TextChanged, txtModel_W.TextChanged, txtGap_H.TextChanged, txtAppraiseNumber.TextChanged, txtPaper_Gap.TextChanged, txtGap_W.TextChanged
+    Private Sub txtPaper_Gap_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPaper_Gap.TextChanged, txtModel_H.TextChanged, txtModel_W.TextChanged, txtGap_H.TextChanged, txtAppraiseNumber.TextChanged, txtGrip_Size.TextChanged, txtGap_W.TextChanged
         計算()
     End Sub
     Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged

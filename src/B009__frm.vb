@@ -386,9 +386,9 @@ Public Class B009袖套frm
         End Select
 
         '用打样数量除以模切数得出所需用纸数，结果给用纸数标签
-        CC = Format(AppraiseNumber / (Model_W * Model_H), "#######.#")
+        CC = AppraiseNumber / (Model_W * Model_H)
         If CC * 10 Mod 10 <> 0 Then
-            CC = CC - (CC * 10 Mod 10) / 10 + 1
+            CC = Int(CC) + 1
         End If
 
         ' The count is split into lots of 500: 1167 gives 167 here and 2 in labLin.
@@ -514,7 +514,7 @@ Public Class B009袖套frm
         計算()
     End Sub
 
-    Private Sub txtGrip_Size_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtModel_W.TextChanged, txtModel_H.TextChanged, txtGrip_Size.TextChanged, txtGap_W.TextChanged, txtAppraiseNumber.TextChanged, txtPaper_Gap.TextChanged
+    Private Sub txtGrip_Size_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtModel_W.TextChanged, txtModel_H.TextChanged, txtGrip_Size.TextChanged, txtGap_W.TextChanged, txtGap_H.TextChanged, txtAppraiseNumber.TextChanged, txtPaper_Gap.TextChanged
         計算()
     End Sub
 

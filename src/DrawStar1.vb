@@ -223,7 +223,6 @@ Module DrawStar1
                 x1(4) = C3 : y1(4) = D3
                 LineGO1(x1, y1, 3, 4, DsLeft)
             Case 2
-                MsgBox("aDFAF")
                 Dim C1 As Single = B1 - (H2 - ply - DeW) : Dim D1 As Single = B3 - Dezx
                 x1(1) = ox1 : y1(1) = oy1
                 x1(2) = B1 : y1(2) = B3
@@ -243,6 +242,9 @@ Module DrawStar1
                 A3 = B1 : B4 = B3 - SW - UpCover + ply * 2
                 C3 = B1 - (H2 - ply - DeW)
                 D3 = B3 - SW - UpCover + Dezx + ply * 2
+                x1(6) = A3 : y1(6) = B4
+                x1(7) = C3 : y1(7) = D3
+                LineGO(x1, y1, 6, 7, DsLeft)
 
         End Select
 

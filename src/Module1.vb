@@ -207,7 +207,7 @@ Module mod_Module1
             If Dh = 0 Then EarSY(7) = EarSY(1) Else If Dh = 2 Then EarSY(7) = EarSY(1) - EarR
         End If
 
-        LineGO(EarS, EarSY, 1, 7, 0)
+        LineGO1(EarS, EarSY, 1, 7, 0)
     End Sub
 
     ''' <summary>
@@ -238,7 +238,7 @@ Module mod_Module1
         Shape(2) = TongueBuckle(S(1), SY(1) - Direction, TL, tw, TR, UpDown)
 
         LineGO1(S, SY, 2, 3, 0)
-        Return Shape(4)
+        Return Shape(2)
     End Function
 
 
@@ -710,6 +710,7 @@ Module mod_Module1
 
         Corelshell.BeginDrawCurve(CorelCentimeters(InsSX4 + INSH2 + InsR), CorelCentimeters(InsSY3 - INSH1))
         Corelshell.DrawCurveLineTo(CorelCentimeters(InsSX5 - INSH2 - InsR), CorelCentimeters(InsSY3 - INSH1))
+        Corelshell.EndDrawCurve()
 
         Call LeftRadian(InsSX5 - INSH2, InsSY3 - INSH1 + InsR, InsR, 0, 2, 0)
 
@@ -852,7 +853,7 @@ Module mod_Module1
     ''' Same ear outline as BoxEarNew with different Dh handling at the ends. After drawing, points
     ''' 2 and 6 are copied into Kline_X/Kline_Y(1 to 2), replacing the values of any earlier call.
     ''' </summary>
-    Public Sub BoxEarNew1(ByVal x As Single, ByVal y As Single, ByVal EarSize1 As Single, ByVal BoxWidthSize As Single, ByVal A_Size As Single, ByRef val As Single, ByVal LR As Short, ByVal Dh As Short)
+    Public Sub BoxEarNew1(ByVal x As Single, ByVal y As Single, ByVal EarSize1 As Single, ByVal BoxWidthSize As Single, ByVal A_Size As Single, ByRef B_Size As Single, ByVal LR As Short, ByVal Dh As Short)
         Dim EarS(10), EarSY(10), EarR As Single, EarSize As Single
         EarSize = EarSize1
         EarR = A_Size / 2 '槽寬
@@ -1100,7 +1101,7 @@ Module mod_Module1
 
         ElseIf LR = 3 Then '小燕尾 (下)
             EarS(1) = x
-            If Dh = 1 Then EarSY(1) = y + SlotR Else EarSY(1) = y
+            EarSY(1) = y
 
             EarS(2) = x - B_Size
             EarSY(2) = EarSY(1) + SlotR
@@ -1119,7 +1120,7 @@ Module mod_Module1
             EarS(9) = EarS(1) - BoxWidthSize
             EarSY(9) = EarSY(2)
             EarS(10) = EarS(1) - BoxWidthSize
-            EarSY(10) = y
+            If Dh = 1 Then EarSY(10) = EarSY(9) Else EarSY(10) = y
             Hr1x1 = EarS(5) - EarR4
             Hr1x2 = EarSY(6)
 

@@ -15,9 +15,9 @@ Partial Public Class T003_稿件檢查器frm
         For Each myMP In myMPG
             myMSs = myMP.Shapes
             For Each myMS In myMSs
-                ' Artistic and paragraph text share this shape type, so both are converted; every
-                ' other shape type is left unchanged.
-                If myMS.Type = CorelDRAW.cdrShapeType.cdrTextShape Then myMS.ConvertToCurves()
+                ' Artistic text is converted while CheckBox1 is checked, paragraph text while
+                ' CheckBox2 is; every other shape type is left unchanged.
+                If myMS.Type = CorelDRAW.cdrShapeType.cdrTextShape AndAlso If(myMS.Text.Type = CorelDRAW.cdrTextType.cdrArtisticText, CheckBox1.Checked, CheckBox2.Checked) Then myMS.ConvertToCurves()
             Next
         Next
     End Sub

@@ -28,7 +28,7 @@ Public Class 開窗蓋盒frm
 
         ' The registry default is "寸". Setting Text here fires TextChanged, but InitFlage is still
         ' False at this point.
-        ComboBox1.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸")
+        ComboBox1.Text = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸"), "寸")
         PictureBox5.Image = StarUp_frm.TitlePicture.Image
         InitFlage = True
         計算()
@@ -74,7 +74,7 @@ Public Class 開窗蓋盒frm
             Draw.ActivePage.Layers(My.Resources.尺寸台紙).Editable = False
             全螢幕預覽()
         Catch ex As Exception
-            ex.Message.ToString()
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub 計算()
@@ -155,10 +155,6 @@ Public Class 開窗蓋盒frm
             EarSize = SW / 2 - 0.2
         End If
 
-        If EarSize > (SH + InsertSize) / 2 Then
-            EarSize = (SH + InsertSize) / 2
-        End If
-
         If SH >= 15 Then
             InsertSize = 3
         ElseIf SH < 15 And SH > 5 Then
@@ -167,6 +163,10 @@ Public Class 開窗蓋盒frm
             InsertSize = 1.5
         Else
             InsertSize = SH - 0.2
+        End If
+
+        If EarSize > (SH + InsertSize) / 2 Then
+            EarSize = (SH + InsertSize) / 2
         End If
 
         UseCommon_distance = SH - InsertSize + 0.5
@@ -227,11 +227,11 @@ Public Class 開窗蓋盒frm
                 LabPaperHd.Text = 公分轉台寸(Heig_size, 3)
         End Select
         Dim PrintTable As Double
-        ' The count is rounded to one decimal, and any fraction then rounds up to a whole sheet.
-        ' For example, 1000 pieces at 6 per sheet give 166.7, which becomes 167.
-        PrintTable = Format(AppraiseNumber / (Model_W * Model_H), "#######.#")
+        ' Any fraction of the count rounds up to a whole sheet. For example, 1000 pieces at 6 per
+        ' sheet give 166.67, which becomes 167.
+        PrintTable = AppraiseNumber / (Model_W * Model_H)
         If PrintTable * 10 Mod 10 <> 0 Then
-            PrintTable = PrintTable - ((PrintTable * 10 Mod 10) / 10) + 1
+            PrintTable = Int(PrintTable) + 1
         End If
 
         ' labPaper shows the sheets left over after whole lots of 500, and labLin shows the number

@@ -140,8 +140,7 @@ Partial Public Class B001雙蓋盒frm
 		End If
 		
 		If CheckBox5.Checked = True Then
-			' CDbl raises an exception on empty or non-numeric text, where Val above yields 0.
-			TonMoveSize = CDbl(TextBox5.Text) / 10
+			TonMoveSize = Val(TextBox5.Text) / 10
 		Else
 			TonMoveSize = 0
 		End If
@@ -226,12 +225,11 @@ Partial Public Class B001雙蓋盒frm
 				LabPaperHd.Text = 公分轉台寸(Heig_size, 3)
 		End Select
 		
-		' Sheets = order quantity / layouts per sheet, cut to one decimal, then any tenth left
-		' adds a whole sheet: 1000/(3*4) = 83.33 → 83.3 → 84. A remainder under 0.05 is lost in
-		' the cut, so 83.04 stays 83.
-		Paper_Wh = CDbl(Format(AppraiseNumber / (Model_W * Model_H), "#######.#"))
+		' Sheets = order quantity / layouts per sheet, and any fraction left adds a whole sheet:
+		' 1000/(3*4) = 83.33 → 84, and 83.04 → 84 too.
+		Paper_Wh = AppraiseNumber / (Model_W * Model_H)
 		If (Paper_Wh * 10 Mod 10 <> 0) Then
-			Paper_Wh = Paper_Wh - (Paper_Wh * 10 Mod 10) / 10 + 1
+			Paper_Wh = Int(Paper_Wh) + 1
 		End If
 		' Splits the sheet count into blocks of 500 and the rest: 1234 gives 234 here and 2 below.
 		LabPaper.Text = Int(Paper_Wh Mod 500) ' 單數

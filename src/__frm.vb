@@ -40,7 +40,7 @@ Partial Public Class B010袖套frm
 
     Private Sub 袖套frm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         InitFlage = False
-        ComboBox1.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸")
+        ComboBox1.Text = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", "寸"), "寸")
         PictureBox5.Image = StarUp_frm.TitlePicture.Image
         Select Case SoftFunction
             Case 4
@@ -96,7 +96,7 @@ Partial Public Class B010袖套frm
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -391,13 +391,11 @@ Partial Public Class B010袖套frm
 
 
         Dim Values As Double
-        ' Model_W and Model_H must both be nonzero here. The quotient is rounded to one decimal
-        ' first.
-        Values = Format(AppraiseNumber / (Model_W * Model_H), "#######.#")
+        Values = AppraiseNumber / (Model_W * Model_H)
 
         ' Any fraction rounds up to a whole sheet, e.g. 1000 / 6 gives 166.7 and then 167.
         If Values * 10 Mod 10 <> 0 Then
-            Values = Values - ((Values * 10 Mod 10) / 10) + 1 '20090104
+            Values = Int(Values) + 1 '20090104
         End If
 
         ' Sheets left over after whole reams of 500, e.g. 1167 gives 167 here and 2 in labLin.
@@ -477,7 +475,7 @@ Partial Public Class B010袖套frm
             If j = 1 Then
                 XMove = 0
             Else
-                XMove = XMove + SingModel_Wd - UseCommon_distance + Gap_H
+                XMove = XMove + SingModel_Wd - UseCommon_distance + Gap_W
             End If
             If i = 1 Then
                 YMove = 0
@@ -496,11 +494,11 @@ Partial Public Class B010袖套frm
                         If i = 1 Then
                             YMove = 0
                         Else
-                            YMove = YMove + singModel_Hd + Gap_W
+                            YMove = YMove + singModel_Hd + Gap_H
                         End If
 
-                        ' Arguments are swapped because after the turn, columns step along y. For
-                        ' the same reason, Gap_H and Gap_W trade roles here.
+                        ' Arguments are swapped because after the turn, columns step along y. Each
+                        ' step keeps its own gap: Gap_W between columns, Gap_H between rows.
                         s2.Move(YMove, XMove)
                     End If
 
@@ -513,7 +511,7 @@ Partial Public Class B010袖套frm
 
                     s2.Name = "Dstr_BoxGroup" & i
 
-                    YMove = YMove + singModel_Hd + Gap_W
+                    YMove = YMove + singModel_Hd + Gap_H
                     s2.Move(YMove, XMove)
                 End If
             Next
@@ -531,7 +529,7 @@ Partial Public Class B010袖套frm
         計算()
     End Sub
 
-    Private Sub txtGrip_Size_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGrip_Size.TextChanged, txtPaper_Gap.TextChanged, txtGap_W.TextChanged, txtModel_W.TextChanged, txtModel_H.TextChanged, txtAppraiseNumber.TextChanged
+    Private Sub txtGrip_Size_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGrip_Size.TextChanged, txtPaper_Gap.TextChanged, txtGap_W.TextChanged, txtGap_H.TextChanged, txtModel_W.TextChanged, txtModel_H.TextChanged, txtAppraiseNumber.TextChanged
         計算()
     End Sub
 

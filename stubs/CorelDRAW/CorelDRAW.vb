@@ -13,6 +13,11 @@ Public Enum cdrShapeType
     cdrGuidelineShape
 End Enum
 
+Public Enum cdrTextType
+    cdrArtisticText
+    cdrParagraphText
+End Enum
+
 Public Enum CdrLineStyle
     cdrOutlineSolid
 End Enum
@@ -259,7 +264,8 @@ Public Class Layer
     End Function
 
     Public Function CreateArtisticText(Left As Double, Bottom As Double, Text As String) As Shape
-        Dim s As New Shape(cdrShapeType.cdrTextShape) With {.Text = Text}
+        Dim s As New Shape(cdrShapeType.cdrTextShape)
+        s.Text.Story = Text
         s.Curve.CreateSubPath(Left, Bottom)
         Return Add(s)
     End Function
@@ -269,6 +275,12 @@ Public Class Layer
         s.Curve.CreateSubPath(x, y)
         Return Add(s)
     End Function
+End Class
+
+''' <summary>The text of a text shape: artistic or paragraph, and its characters.</summary>
+Public Class Text
+    Public Type As cdrTextType
+    Public Story As String
 End Class
 
 ''' <summary>Shapes(1) is the front-most; Shapes("name") the first top-level shape of that name.</summary>
@@ -286,7 +298,7 @@ Public Class Shape
     Public Curve As New Curve
     Public Fill As New Fill
     Public Outline As New Outline
-    Public Text As String
+    Public Text As New Text
     Public Angle As Double
     Public CornerRadius As Integer()
     ''' <summary>The shapes a group or the selection holds.</summary>
@@ -351,6 +363,7 @@ Public Class Shape
         Dim s As Shape = DirectCast(MemberwiseClone(), Shape)
         s.Curve = New Curve
         s.Curve.CopyAssign(Curve)
+        s.Text = New Text With {.Type = Text.Type, .Story = Text.Story}
         s.Fill = New Fill With {.UniformColor = Fill.UniformColor, .NoFill = Fill.NoFill}
         s.Outline = New Outline With {.Width = Outline.Width, .Color = Outline.Color, .NoOutline = Outline.NoOutline}
         s.Children = Children.ConvertAll(Function(c) c.Copy())

@@ -47,7 +47,7 @@ Public Class B001雙蓋盒測試
         開始(Sub(表) 表.txtGap_H.Text = "5",
             Sub(表)
                 Assert.Equal({40.3, 35.5}, 頁面())
-                Assert.Contains(台紙.Shapes.List, Function(s) s.Text = "100 X 60 X 30mm  紙大: 40.3 X 35.5公分")
+                Assert.Contains(台紙.Shapes.List, Function(s) s.Text.Story = "100 X 60 X 30mm  紙大: 40.3 X 35.5公分")
                 Dim 盒 = 盒群組()
                 Assert.Equal(4, 盒.Count)
                 ' Each box is 19.5 wide and 19 high; columns 19.5 + 0.3 apart, rows 19 + 0.5 - 4.5 apart.
@@ -157,6 +157,51 @@ Public Class B001雙蓋盒測試
                 Dim 外 = 路徑(換邊(0), "Dstr_Box2TM_Line")
                 Dim 左 = 換邊(0).Bounds()(0)
                 Assert.True(外.Any(Function(p) p.Nodes.Count = 6 AndAlso 近(p.Nodes(0), 左 + 12, p.Nodes(0).Y) AndAlso p.Nodes(2).Y > p.Nodes(0).Y))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 張數進位且空欄不中斷計算()
+        用表(Sub(表)
+                表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5"
+            End Sub,
+            Sub(表)
+                ' 2501 / 25 = 100.04 sheets, which takes 101.
+                表.txtAppraiseNumber.Text = "2501"
+                Assert.Equal({"101", "0"}, {表.LabPaper.Text, 表.labLin.Text})
+                表.txtAppraiseNumber.Text = ""
+                Assert.Equal({"0", "0"}, {表.LabPaper.Text, 表.labLin.Text})
+                ' The tongue's height box emptied while the tongue is on counts as 0.
+                Dim 高 = 表.LabPaperHd.Text
+                表.CheckBox5.Checked = True : 表.TextBox5.Text = ""
+                Assert.Equal(高, 表.LabPaperHd.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 計算a扣去每兩列共用的邊()
+        用表(Sub(表)
+                表.txtModel_W.Text = "3" : 表.txtModel_H.Text = "3"
+                表.CheckBox5.Checked = True : 表.TextBox5.Text = ""
+            End Sub,
+            Sub(表)
+                表.計算a()
+                ' Rows 19 high, 3 of them with 0.3 gaps, less the shared 4.5 twice, plus the 1 grip.
+                Assert.Equal({"60.1", "49.6"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 第二種耳片的最後一角接上左邊()
+        ' 不同邊 ends the outline with the ear under the first panel, then the left edge, which
+        ' starts 0.1 up with 0.2 mm slots.
+        開始(Sub(表)
+                表.RadioButton3.Checked = True : 表.EarRadioButton2.Checked = True
+            End Sub,
+            Sub(表)
+                Dim 段 = 路徑(台紙.Shapes("Dstr_BoxGroup"), "Dstr_BoxTM_Line")
+                Assert.True(近(段.Last.StartPoint, 0.5, 5.1))
+                Assert.True(近(段(段.Count - 2).EndPoint, 0.5, 5.1))
             End Sub)
     End Sub
 End Class

@@ -78,7 +78,7 @@ Public Class B005上掀式黏貼盒測試
 
     <Fact>
     Public Sub 標題寫出本表的尺寸()
-        開始("120", Sub() Assert.Contains(台紙.Shapes.List, Function(s) s.Text = "120 X 60 X 30mm  紙大: 42.3 X 42.3公分"))
+        開始("120", Sub() Assert.Contains(台紙.Shapes.List, Function(s) s.Text.Story = "120 X 60 X 30mm  紙大: 42.3 X 42.3公分"))
     End Sub
 
     <Fact>
@@ -90,5 +90,20 @@ Public Class B005上掀式黏貼盒測試
                       Assert.Equal({77.3, 43.3}, 頁面())
                       Assert.Equal({"0.5,1.5,40,20", "0.5,21.8,40,20", "36.8,0.5,40,20", "36.8,20.8,40,20"}, 盒位置())
                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 張數進位而空欄與咬口都重算()
+        用表(Sub(表)
+                ' 2501 / 25 = 100.04 sheets, which takes 101.
+                表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5" : 表.txtAppraiseNumber.Text = "2501"
+                Assert.Equal({"101", "0"}, {表.labPaper.Text, 表.labLin.Text})
+                ' A count box emptied while typing leaves the form working.
+                表.txtModel_W.Text = ""
+                表.txtModel_W.Text = "5"
+                Assert.Equal({"103.2", "87.2"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
+                表.txtGrip_Size.Text = "30"
+                Assert.Equal("89.2", 表.LabPaperHd.Text)
+            End Sub)
     End Sub
 End Class

@@ -31,7 +31,7 @@ Public Class B009袖套測試
                 Dim 頁 = Drawmarker.mod_Module1.Draw.ActivePage
                 Assert.Equal({40.3, 22.3}, 頁面())
                 Assert.Equal({"製稿圖層", "尺寸台紙", "裁切線", "尺寸標示"}, 頁.Layers.List.Skip(1).Select(Function(l) l.Name))
-                Assert.Contains(頁.Shapes.List, Function(s) s.Text = "100 X 60 X 30mm")
+                Assert.Contains(頁.Shapes.List, Function(s) s.Text.Story = "100 X 60 X 30mm")
                 ' Sleeves 19.5 x 10, columns 19.5 + 0.3 apart and rows 10 + 0.3 apart.
                 Dim 位置 = 盒位置()
                 Assert.Equal({"0.5,0.5,19.5,10", "0.5,10.8,19.5,10", "20.3,0.5,19.5,10", "20.3,10.8,19.5,10"}, 位置)
@@ -71,6 +71,21 @@ Public Class B009袖套測試
                 Assert.DoesNotContain(盒, Function(g) g.Name = "Dstr_BoxGroupB")
                 Dim 位置 = 盒位置()
                 Assert.Equal({"0.5,0.5,10,19.5", "10.8,0.5,10,19.5", "21.1,0.5,10,19.5"}, 位置)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 張數進位而空欄與上下間距都重算()
+        用表(Sub(表)
+                ' 2501 / 25 = 100.04 sheets, which takes 101.
+                表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5" : 表.txtAppraiseNumber.Text = "2501"
+                Assert.Equal({"101", "0"}, {表.labPaper.Text, 表.labLin.Text})
+                表.txtAppraiseNumber.Text = ""
+                Assert.Equal({"0", "0"}, {表.labPaper.Text, 表.labLin.Text})
+                ' Five rows of 10 with four gaps, the gap 0.3 and then 1.3.
+                Assert.Equal("53.2", 表.LabPaperHd.Text)
+                表.txtGap_H.Text = "13"
+                Assert.Equal("57.2", 表.LabPaperHd.Text)
             End Sub)
     End Sub
 End Class

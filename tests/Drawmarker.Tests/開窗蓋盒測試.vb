@@ -16,6 +16,11 @@ Public Class 開窗蓋盒測試
                 表.ComboBox1.Text = "寸" : 表.txtAppraiseNumber.Text = "2001"
                 Assert.Equal({"18.381", "11.814"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
                 Assert.Equal({"1", "1"}, {表.labPaper.Text, 表.labLin.Text})
+                ' 2501 / 25 = 100.04 sheets, which takes 101; an emptied quantity needs none.
+                表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5" : 表.txtAppraiseNumber.Text = "2501"
+                Assert.Equal({"101", "0"}, {表.labPaper.Text, 表.labLin.Text})
+                表.txtAppraiseNumber.Text = ""
+                Assert.Equal({"0", "0"}, {表.labPaper.Text, 表.labLin.Text})
                 Assert.Empty(介面.訊息)
             End Sub)
     End Sub
@@ -50,7 +55,7 @@ Public Class 開窗蓋盒測試
                 Assert.Equal({55.7, 35.8}, 頁面())
                 Assert.Same(台紙, Drawmarker.mainModule.LR1)
                 Assert.False(台紙.Editable)
-                Assert.Contains(台紙.Shapes.List, Function(s) s.Text = "100 X 60 X 30mm  紙大: 55.7 X 35.8公分")
+                Assert.Contains(台紙.Shapes.List, Function(s) s.Text.Story = "100 X 60 X 30mm  紙大: 55.7 X 35.8公分")
                 ' Boxes 27.2 x 18.8, columns 27.2 + 0.3 apart, rows 19 + 0.3 - 4.5 apart.
                 Assert.Equal({"0.5,0.6,27.2,18.8", "0.5,15.4,27.2,18.8", "28,0.6,27.2,18.8", "28,15.4,27.2,18.8"}, 盒位置())
                 ' The 30 x 50 mm window is centred on the panel from x 20.4 to 26.2, y 5 to 15.
