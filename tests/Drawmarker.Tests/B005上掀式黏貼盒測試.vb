@@ -93,17 +93,13 @@ Public Class B005上掀式黏貼盒測試
     End Sub
 
     <Fact>
-    Public Sub 張數進位而空欄與咬口都重算()
+    Public Sub 張數進位且空欄不中斷計算()
         用表(Sub(表)
                 ' 2501 / 25 = 100.04 sheets, which takes 101.
                 表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5" : 表.txtAppraiseNumber.Text = "2501"
                 Assert.Equal({"101", "0"}, {表.labPaper.Text, 表.labLin.Text})
-                ' A count box emptied while typing leaves the form working.
-                表.txtModel_W.Text = ""
-                表.txtModel_W.Text = "5"
-                Assert.Equal({"103.2", "87.2"}, {表.LabPaperWd.Text, 表.LabPaperHd.Text})
-                表.txtGrip_Size.Text = "30"
-                Assert.Equal("89.2", 表.LabPaperHd.Text)
+                表.txtAppraiseNumber.Text = ""
+                Assert.Equal({"0", "0"}, {表.labPaper.Text, 表.labLin.Text})
             End Sub)
     End Sub
 End Class

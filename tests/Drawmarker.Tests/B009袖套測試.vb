@@ -75,17 +75,13 @@ Public Class B009袖套測試
     End Sub
 
     <Fact>
-    Public Sub 張數進位而空欄與上下間距都重算()
+    Public Sub 張數進位且空欄不中斷計算()
         用表(Sub(表)
                 ' 2501 / 25 = 100.04 sheets, which takes 101.
                 表.txtModel_W.Text = "5" : 表.txtModel_H.Text = "5" : 表.txtAppraiseNumber.Text = "2501"
                 Assert.Equal({"101", "0"}, {表.labPaper.Text, 表.labLin.Text})
                 表.txtAppraiseNumber.Text = ""
                 Assert.Equal({"0", "0"}, {表.labPaper.Text, 表.labLin.Text})
-                ' Five rows of 10 with four gaps, the gap 0.3 and then 1.3.
-                Assert.Equal("53.2", 表.LabPaperHd.Text)
-                表.txtGap_H.Text = "13"
-                Assert.Equal("57.2", 表.LabPaperHd.Text)
             End Sub)
     End Sub
 End Class

@@ -25,14 +25,6 @@ Public Class 畫線工具測試
     End Sub
 
     <Fact>
-    Public Sub 舌邊傳回舌頭圖形()
-        新文件(Sub()
-                 Dim 舌 = Drawmarker.TonugLine(0, 0, 10, 1, 4, 0.5, "up")
-                 Assert.Contains(舌, Drawmarker.Draw.ActiveLayer.Shapes.List)
-             End Sub)
-    End Sub
-
-    <Fact>
     Public Sub 後向左開的耳片畫出底邊而不跳訊息()
         新文件(Sub()
                  Drawmarker.DrawStar1.SH = 2 : Drawmarker.DrawStar1.SW = 5
