@@ -1,7 +1,7 @@
 Option Explicit On
 
 Imports Drawmarker.mainModule
-Imports Drawmarker.mod_DrawStar1
+Imports Drawmarker.DrawStar1
 Imports Drawmarker.Mod單位轉換
 Public Class 開窗蓋盒frm
     Dim Ax(60), Ay(60), Bx(60), By(60) As Single
