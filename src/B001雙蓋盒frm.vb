@@ -20,7 +20,7 @@ Partial Public Class B001雙蓋盒frm
 
 
     Sub Measurement()
-        Dim middle, tmpY, tmpX, tmpStart As Single
+        Dim middle As Single
         ' Horizontal dimension lines are offset by half the sheet height, so their spacing grows
         ' with Heig_size; the vertical set below switches to half of Wid_Size.
         middle = Heig_size / 2
@@ -28,49 +28,22 @@ Partial Public Class B001雙蓋盒frm
         ' land on whatever layer was active.
         Draw.ActivePage.Layers(My.Resources.尺寸標示).Activate()
 
-        tmpStart = Ax(1)
-        tmpY = Ay(1)
-        tmpX = Ax(8)
-        Call SizelineW1(tmpStart, tmpY, tmpX, middle + 1, 0)
-        tmpStart = Ax(8)
-        tmpY = Ay(8)
-        tmpX = Ax(13)
-        Call SizelineW1(tmpStart, tmpY, tmpX, middle + 1, 0)
-        tmpStart = Ax(14)
-        tmpY = Ay(14)
-        tmpX = Ax(20)
-        Call SizelineW1(tmpStart, tmpY, tmpX, middle + 1, 0)
-        tmpStart = Ax(20)
-        tmpY = Ay(20)
-        tmpX = Ax(21)
-        Call SizelineW1(tmpStart, tmpY, tmpX, middle + 1, 0)
+        Call SizelineW1(Ax(1), Ay(1), Ax(8), middle + 1, 0)
+        Call SizelineW1(Ax(8), Ay(8), Ax(13), middle + 1, 0)
+        Call SizelineW1(Ax(14), Ay(14), Ax(20), middle + 1, 0)
+        Call SizelineW1(Ax(20), Ay(20), Ax(21), middle + 1, 0)
         '**********************
         middle = Wid_Size / 2
-        tmpY = Ax(8)
-        tmpStart = Ay(10)
-        tmpX = Ay(8)
-        Call SizelineH1(tmpStart, tmpY, tmpX, -middle - 1, tmpStart - middle - 2, 0)
-        tmpY = Ax(8) - SH
-        tmpStart = Ay(8)
-        tmpX = Ay(1)
-        Call SizelineH1(tmpStart, tmpY, tmpX, -middle - 1, 0, 0)
-        tmpY = Ax(1)
-        tmpStart = Ay(1)
-        tmpX = Ay(44)
-        Call SizelineH1(tmpStart, tmpY, tmpX, -middle - 1, 0, 0)
+        Call SizelineH1(Ay(10), Ax(8), Ay(8), -middle - 1, Ay(10) - middle - 2, 0)
+        Call SizelineH1(Ay(8), Ax(8) - SH, Ay(1), -middle - 1, 0, 0)
+        Call SizelineH1(Ay(1), Ax(1), Ay(44), -middle - 1, 0, 0)
         ' Same RadioButton5 state that selects the 不同邊 diagrams in ShowPicture; the two branches
         ' measure different points, Ax/Ay 24–27 here and 37–38 offset by SW, SH and InsertSize
         ' below.
         If RadioButton5.Checked = True Then
-            tmpY = Ax(25)
-            tmpStart = Ay(25)
-            tmpX = Ay(27)
             Call SizelineH1(Ay(24), Ax(24), Ay(24) - SH, middle + 1, 0, 0)
-            Call SizelineH1(tmpStart, tmpY, tmpX, middle + 1, tmpStart - middle + 2, 0)
+            Call SizelineH1(Ay(25), Ax(25), Ay(27), middle + 1, Ay(25) - middle + 2, 0)
         Else
-            tmpY = Ax(38) - SH
-            tmpStart = Ay(38) - SH
-            tmpX = Ay(38) - SH - InsertSize
             Call SizelineH1(Ay(37), Ax(37) - SW, Ay(37) - SH, -middle + 1, 0, 0)
             Call SizelineH1(Ay(37) - SH, Ax(37) - SW, Ay(37) - SH - InsertSize, -middle - 2, Ay(37) - SH - InsertSize - middle, 0)
         End If
@@ -89,40 +62,31 @@ Partial Public Class B001雙蓋盒frm
     ''' radio is checked, the current image stays.
     ''' </summary>
     Sub ShowPicture()
-        Dim CHAB As Integer = 0
         If PastLeft_Check.Checked = True Then
             If RadioButton5.Checked = True Then
                 If CheckBox5.Checked = True Then
-                    CHAB = 4
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子不同邊左糊加舌扣平面圖
                 Else
-                    CHAB = 1
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子不同邊左糊不加舌扣平面圖
                 End If
             Else
                 If CheckBox5.Checked = True Then
-                    CHAB = 2
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子同邊左糊加舌扣平面圖
                 Else
-                    CHAB = 3
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子同邊左糊不加舌扣平面圖
                 End If
             End If
         ElseIf PastRight_Check.Checked = True Then
             If RadioButton5.Checked = True Then
                 If CheckBox5.Checked = True Then
-                    CHAB = 0
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子不同邊右糊舌扣平面圖
                 Else
-                    CHAB = 5
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子不同邊右糊無舌扣平面圖
                 End If
             Else
                 If CheckBox5.Checked = True Then
-                    CHAB = 6
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子同邊右糊舌扣平面圖
                 Else
-                    CHAB = 7
                     Me.PictureBox1.Image = My.Resources.雙蓋盒蓋子同邊右糊無舌扣平面圖
                 End If
             End If
@@ -143,8 +107,6 @@ Partial Public Class B001雙蓋盒frm
             ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close path, including Button2, so the unit choice is always written under
         ' HKCU\Software\DrawMaker\UnitSet and StarUp_frm is always shown again.
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", ComboBox1.Text)
         StarUp_frm.Show()
     End Sub

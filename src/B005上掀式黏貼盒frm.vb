@@ -430,8 +430,6 @@ Public Class B005上掀式黏貼盒frm
     End Sub
 
     Private Sub 上掀式黏貼盒frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         ' The unit choice is saved here for the next load.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", ComboBox1.Text)
         StarUp_frm.Show()

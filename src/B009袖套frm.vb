@@ -191,8 +191,6 @@ Public Class B009袖套frm
     End Sub
 
     Sub K線()
-        Dim Dd(15) As CorelDRAW.Shape
-
         ' A fold at Ax(1) is drawn only when the flap is on the left, and one at Ax(5) only when
         ' it is on the right. The panel boundaries 2, 3 and 4 always get a fold.
         If PastRight_Check.Checked = False Then
@@ -238,8 +236,6 @@ Public Class B009袖套frm
     End Sub
 
     Private Sub 袖套frm_FormClosing(eventSender As System.Object, eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         StarUp_frm.Show()
     End Sub
 

@@ -231,8 +231,6 @@ Partial Public Class B010袖套frm
     End Sub
 
     Private Sub 袖套frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         ' Saves the unit that Load restores, with "寸" as the default.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", ComboBox1.Text)
         StarUp_frm.Show()
@@ -294,7 +292,6 @@ Partial Public Class B010袖套frm
 
     Sub 計算()
 
-        Dim TempFlag As Boolean
         ' Designer setup and the unit load raise TextChanged before every input is ready, so
         ' nothing is computed until Load sets InitFlage.
         If InitFlage = False Then Exit Sub

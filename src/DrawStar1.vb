@@ -143,13 +143,8 @@ Module DrawStar1
         Dim Shp1(10) As CorelDRAW.Shape
         Dim x1(30), y1(30) As Single
         Dim x2(50), y2(50) As Single
-        Dim ox1, oy1, ox2, oy2, ox3, oy3 As Single
+        Dim ox1, oy1 As Single
         Dim ABC As Single
-        Dim DW1 As Single
-        Dim cx1, cy1 As Single
-        Dim cx2, cy2 As Single
-        Dim cx3, cy3 As Single
-        Dim cx4, cy4 As Single
         Dim H2 As Single = SH
         '===================
         'RL0表示前向左開

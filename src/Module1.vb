@@ -287,7 +287,6 @@ Module mod_Module1
     ''' straight run and each arc is its own subpath, and index 32 is never set or drawn.
     ''' </summary>
     Sub InsertdowA(ByRef x As Single, ByRef y As Single, ByRef lr As Single, ByRef InsSL As Single, ByRef InsSW As Single, ByRef InsSH As Single, ByRef fm As Single)  '輸入  x,y為插銷左下角頂點 mTipL:指頭長 mTipW:指頭寬 fm:Form物件
-        Dim Shape(16) As CorelDRAW.Shape
         Dim Insert_X(50), Insert_Y(50), IX0, IY0, IX00, IY00, m As Single
         Dim fss, tw, GX, GY, BW, Zitem, BH, GX2, gy2, BW2, HalfH As Single
         fss = fm

@@ -34,9 +34,6 @@ Public Class 開窗蓋盒frm
         計算()
     End Sub
     Private Sub 開窗蓋盒frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DrawMaker", "UnitSet", ComboBox1.Text)
 
         StarUp_frm.Show()
