@@ -203,13 +203,13 @@ Public Class B005上掀式黏貼盒frm
         KLineX(4) = Kline_X(4) : KLiney(4) = Kline_Y(4)
 
         LineGO1(Ax, Ay, 2, 5, 0)
-        LeftRadianNew(Ax(5), Ay(5), Val(Prof_Fh), 0, 0, 1)
+        LeftRadianNew(Ax(5), Ay(5), Prof_Fh, 0, 0, 1)
         LineGO1(Ax, Ay, 6, 7, 0)
-        LeftRadianNew(Ax(7), Ay(7), Val(Prof_Fh), 0, 1, 1)
+        LeftRadianNew(Ax(7), Ay(7), Prof_Fh, 0, 1, 1)
         LineGO1(Ax, Ay, 8, 14, 0)
-        LeftRadianNew(Ax(14), Ay(14), Val(Prof_Fh), 0, 2, 1)
+        LeftRadianNew(Ax(14), Ay(14), Prof_Fh, 0, 2, 1)
         LineGO1(Ax, Ay, 16, 17, 0)
-        LeftRadianNew(Ax(17), Ay(17), Val(Prof_Fh), 0, 3, 1)
+        LeftRadianNew(Ax(17), Ay(17), Prof_Fh, 0, 3, 1)
         LineGO1(Ax, Ay, 18, 21, 0)
         Call TonugLine1(Ax(22), Ay(22), Prof_Width, Tongue_height, Tongue_width, Tongue_arc, "down")
         KLineX(5) = Kline_X(1) : KLiney(5) = Kline_Y(1)
@@ -415,7 +415,7 @@ Public Class B005上掀式黏貼盒frm
         Dim paperSum As Double
         ' Sheets are the order quantity over boxes per sheet. Any fraction rounds up, so 1000
         ' over 6 gives 166.67 and then 167.
-        paperSum = AppraiseNumber / CInt(Model_W * Model_H)   '開數
+        paperSum = AppraiseNumber / (Model_W * Model_H)   '開數
         If (paperSum * 10) Mod 10 <> 0 Then    '有正負數頭制,只取整數小數第一位數
             paperSum = Int(paperSum) + 1
         End If
