@@ -187,59 +187,59 @@ Module DrawStar1
                 x1(1) = ox1 : y1(1) = oy1
                 x1(2) = B1 : y1(2) = B3
                 x1(3) = C1 : y1(3) = D1
-                LineGO1(x1, y1, 1, 3, DsLeft)
+                LineGO1(x1, y1, 1, 3, 0)
                 LeftRadianNew(E1, F1, Dezx, ABC, 1, 1)
                 x1(4) = A1 : y1(4) = P1
                 x1(5) = A2 : y1(5) = B2
-                LineGO1(x1, y1, 4, 5, DsLeft)
+                LineGO1(x1, y1, 4, 5, 0)
                 LeftRadianNew(A2, B2, Dezx, ABC, 2, 1)
                 x1(6) = A3 : y1(6) = B4
                 x1(7) = C3 : y1(7) = D3
-                LineGO1(x1, y1, 6, 7, DsLeft)
+                LineGO1(x1, y1, 6, 7, 0)
             Case 1
                 Dim C1 As Single = B1 - (H2 - ply - DeW) : Dim D1 As Single = B3 - Dezx
                 x2(2) = x2(1) - (H2 - ply - DeW) : y2(2) = y2(1) - Dezx
-                LineGO1(x2, y2, 0, 2, DsLeft)
+                LineGO1(x2, y2, 0, 2, 0)
                 LeftRadianNew(B1 - (H2 - ply), B3 - Dezx - DeW, Dezx, ABC, 0, 1)
-                SetOutLineColor(dsLeftUp)
+                SetOutLineColor(0)
 
                 Dim P1 As Single = B1 - (H2 - ply) : Dim Q1 As Single = B3 - Dezx - DeW
                 Dim A1 As Single = P1 : Dim B2 As Single
                 B2 = B3 - (SW + UpCover - Dezx * 2) + ply * 2
                 x1(1) = P1 : y1(1) = Q1
                 x1(2) = A1 : y1(2) = B2
-                LineGO1(x1, y1, 1, 2, DsLeft)
+                LineGO1(x1, y1, 1, 2, 0)
                 LeftRadianNew(A1 + Dezx, B2 - Dezx, Dezx, ABC, 3, 1)
-                SetOutLineColor(dsLeftUp)
+                SetOutLineColor(0)
                 Dim A3 As Single = B1 : Dim B4 As Single = B3 - SW - UpCover + ply * 2
                 Dim C3 As Single = B1 - (H2 - ply - DeW)
                 Dim D3 As Single = B3 - SW - UpCover + Dezx + ply * 2
                 x1(3) = A3 : y1(3) = B4
                 x1(4) = C3 : y1(4) = D3
-                LineGO1(x1, y1, 3, 4, DsLeft)
+                LineGO1(x1, y1, 3, 4, 0)
             Case 2
                 Dim C1 As Single = B1 - (H2 - ply - DeW) : Dim D1 As Single = B3 - Dezx
                 x1(1) = ox1 : y1(1) = oy1
                 x1(2) = B1 : y1(2) = B3
                 x1(3) = C1 : y1(3) = D1
-                LineGO(x1, y1, 1, 3, DsLeft)
+                LineGO(x1, y1, 1, 3, 0)
                 LeftRadian(B1 - (H2 - ply), B3 - Dezx - DeW, Dezx, ABC, 0, 1)
-                SetOutLineColor(dsLeftUp)
+                SetOutLineColor(0)
                 Dim P1 As Single = B1 - (H2 - ply) : Dim Q1 As Single = B3 - Dezx - DeW
                 Dim A1 As Single, B2 As Single
                 A1 = P1 : B2 = B3 - (SW + UpCover - Dezx * 2) + ply * 2
                 x1(4) = P1 : y1(4) = Q1
                 x1(5) = A1 : y1(5) = B2
-                LineGO(x1, y1, 4, 5, DsLeft)
+                LineGO(x1, y1, 4, 5, 0)
                 LeftRadian(A1 + Dezx, B2 - Dezx, Dezx, ABC, 3, 1)
-                SetOutLineColor(dsLeftUp)
+                SetOutLineColor(0)
                 Dim A3 As Single : Dim B4 As Single : Dim C3 As Single : Dim D3 As Single
                 A3 = B1 : B4 = B3 - SW - UpCover + ply * 2
                 C3 = B1 - (H2 - ply - DeW)
                 D3 = B3 - SW - UpCover + Dezx + ply * 2
                 x1(6) = A3 : y1(6) = B4
                 x1(7) = C3 : y1(7) = D3
-                LineGO(x1, y1, 6, 7, DsLeft)
+                LineGO(x1, y1, 6, 7, 0)
 
         End Select
 
@@ -275,14 +275,14 @@ Module DrawStar1
                 x1(4) = x1(3) - Span : y1(4) = y1(3) - (Dep)
                 x1(5) = x1(1) : y1(5) = y1(4)
 
-                LineGO1(x1, y1, 1, 5, dsLeftUp)
+                LineGO1(x1, y1, 1, 5, 0)
             Case 1
                 x1(1) = 0 + x : y1(1) = 0 + y
                 x1(2) = x1(1) - SmallEarLeng : y1(2) = y1(1)
                 x1(3) = x1(2) : y1(3) = y1(2) - (SH2 - Dep)
                 x1(4) = x1(3) + Span : y1(4) = y1(3) - (Dep)
                 x1(5) = x1(1) : y1(5) = y1(4)
-                LineGO1(x1, y1, dsRight, 5, dsLeftUp)
+                LineGO1(x1, y1, 1, 5, 0)
             Case 2
 
                 x1(1) = 0 + x : y1(1) = 0 + y
@@ -290,14 +290,14 @@ Module DrawStar1
                 x1(3) = x1(2) : y1(3) = y1(2) + (SH2 - Dep)
                 x1(4) = x1(3) - Span : y1(4) = y1(3) + Dep
                 x1(5) = x1(1) : y1(5) = y1(4)
-                LineGO1(x1, y1, dsRight, 5, dsLeftUp)
+                LineGO1(x1, y1, 1, 5, 0)
             Case Else
                 x1(1) = x : y1(1) = y
                 x1(2) = x1(1) - SmallEarLeng : y1(2) = y1(1)
                 x1(3) = x1(2) : y1(3) = y1(2) + (SH2 - Dep)
                 x1(4) = x1(3) + Span : y1(4) = y1(3) + Dep
                 x1(5) = x1(1) : y1(5) = y1(4)
-                LineGO1(x1, y1, dsRight, 5, dsLeftUp)
+                LineGO1(x1, y1, 1, 5, 0)
         End Select
     End Sub
 
