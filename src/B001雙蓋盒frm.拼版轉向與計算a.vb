@@ -281,8 +281,8 @@ Partial Public Class B001雙蓋盒frm
         End Select
         ' MoveX and MoveY place the first box inside the grip and side margins, and PastLeft_Check
         ' moves it a further InsertSize.
-        MoveX = -(Heig_size) + (SL + SH + InsertSize) + Grip_Size
-		If PastLeft_Check.Checked = True Then MoveY = -(InsertSize) - Paper_Gap Else MoveY = -(Paper_Gap)
+        MoveY = -(Heig_size) + (SL + SH + InsertSize) + Grip_Size
+		If PastLeft_Check.Checked = True Then MoveX = -(InsertSize) - Paper_Gap Else MoveX = -(Paper_Gap)
         '並數-第幾折=總套數/(幾折*並數)
         Dim temp As Double
         ' Sheets needed = order / boxes per sheet.

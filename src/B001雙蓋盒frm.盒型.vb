@@ -33,10 +33,8 @@ Partial Public Class B001雙蓋盒frm
         Dim 版 As String = If(Normal, "", "2")
 
         '且運算還是不太清楚
-        Ax(1) = -MoveY
-        ' The x origin comes from MoveY and the y origin from MoveX, which matches the swapped
-        ' sides.
-        Ay(1) = -MoveX + SL
+        Ax(1) = -MoveX
+        Ay(1) = -MoveY + SL
         Ax(2) = Ax(1) + B_Size
         Ay(2) = Ay(1)
         ' This splits the SH-wide side into the two dust-flap widths. For SH=40, A_Size=10 and

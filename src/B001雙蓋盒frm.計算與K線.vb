@@ -196,11 +196,11 @@ Partial Public Class B001雙蓋盒frm
 			TurnTo_Flage = False
 		End If
 		
-		MoveX = -(SH + InsertSize) - Paper_Gap
+		MoveY = -(SH + InsertSize) - Paper_Gap
 		If PastLeft_Check.Checked = True Then
-			MoveY = -InsertSize - Paper_Gap
+			MoveX = -InsertSize - Paper_Gap
 		Else
-			MoveY = 0 - Paper_Gap
+			MoveX = 0 - Paper_Gap
 		End If
 		
 		' The paper gap is added on both long edges but on one short edge only; the grip takes the

@@ -158,8 +158,7 @@ Public Class B005上掀式黏貼盒frm
     End Sub
     Sub 上掀式黏貼盒()
 
-        ' movex feeds Y and movey feeds X, the reverse of their names.
-        Ay(1) = 0 + movex : Ax(1) = 0 - movey
+        Ay(1) = 0 + movey : Ax(1) = 0 - movex
         Ay(2) = Ay(1) : Ax(2) = Ax(1) + Prof_Width
         Ay(3) = Ay(2) + (Prof_Dh - prof_hh) : Ax(3) = Ax(2) + prof_hh
         Ay(4) = Ay(2) + Prof_Dh : Ax(4) = Ax(2) + Prof_Dh
@@ -370,20 +369,20 @@ Public Class B005上掀式黏貼盒frm
         ' room for the even rows shifted left.
         If Model_H > 1 Then
             If TurnTo_Flage Then
-                movey = (-Prof_Gh) - Paper_Gap
+                movex = (-Prof_Gh) - Paper_Gap
             Else
-                movey = -(Prof_Gh + Paper_Gap) - (Prof_Dh - Prof_Gh)
+                movex = -(Prof_Gh + Paper_Gap) - (Prof_Dh - Prof_Gh)
             End If
         Else
-            movey = (-Prof_Gh) - Paper_Gap
+            movex = (-Prof_Gh) - Paper_Gap
         End If
         ' The box reaches Dh + Eh + Height below Ay(1), so its bottom edge lands at Paper_Gap.
         ' When turned, the Prof_Dh - Prof_Gh margin moves to this axis because the group is
         ' rotated by 90.
         If TurnTo_Flage Then
-            movex = Prof_Dh + Prof_Eh + Prof_Height + Paper_Gap + (Prof_Dh - Prof_Gh)
+            movey = Prof_Dh + Prof_Eh + Prof_Height + Paper_Gap + (Prof_Dh - Prof_Gh)
         Else
-            movex = Prof_Dh + Prof_Eh + Prof_Height + Paper_Gap
+            movey = Prof_Dh + Prof_Eh + Prof_Height + Paper_Gap
         End If
 
         B_Size = 0.2

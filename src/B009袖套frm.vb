@@ -115,8 +115,8 @@ Public Class B009袖套frm
         ' Ax(1) = InsertSize + Paper_Gap for a left paste flap, or 1 + Paper_Gap for a right one.
         ' Either way the flap or open edge starts at Paper_Gap. Ay(1) = SL + Paper_Gap, so the
         ' bottom edge lies at Paper_Gap.
-        Ax(1) = 0 - movey
-        Ay(1) = 0 + movex
+        Ax(1) = 0 - movex
+        Ay(1) = 0 + movey
         Ax(2) = Ax(1) + SW
         Ay(2) = Ay(1)
         Ax(3) = Ax(2) + SH
@@ -345,12 +345,12 @@ Public Class B009袖套frm
         Heig_Size = SL * Model_H + Gap_H * (Model_H - 1)
 
         If PastRight_Check.Checked = True Then
-            movey = -1 - Paper_Gap
+            movex = -1 - Paper_Gap
         Else
-            movey = -(InsertSize) - Paper_Gap
+            movex = -(InsertSize) - Paper_Gap
         End If
 
-        movex = SL + Paper_Gap
+        movey = SL + Paper_Gap
         ' The swap happens before margins are added, so the gap and grip are applied to the final
         ' orientation. TurnTo_Flage selects 拼版轉向.
         If Heig_Size > Wid_size Then

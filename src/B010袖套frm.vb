@@ -113,8 +113,8 @@ Partial Public Class B010袖套frm
     Sub Sleevebox1()
 
 
-        Ax(1) = -movey
-        Ay(1) = 0 + movex
+        Ax(1) = -movex
+        Ay(1) = 0 + movey
 
         Ax(2) = Ax(1) + SW
         Ay(2) = Ay(1)
@@ -348,12 +348,12 @@ Partial Public Class B010袖套frm
         ' With the flap on the left, the box starts one flap width in, so the flap stays on the
         ' sheet.
         If PastRight_Check.Checked = True Then
-            movey = -1 - Paper_Gap
+            movex = -1 - Paper_Gap
         Else
-            movey = -(InsertSize) - Paper_Gap
+            movex = -(InsertSize) - Paper_Gap
         End If
 
-        movex = SL + Paper_Gap
+        movey = SL + Paper_Gap
 
         ' The swap comes before the margins below, so margins land on the final orientation.
         ' TurnTo_Flage picks the rotated layout in Button1_Click.
