@@ -284,19 +284,19 @@ Partial Public Class B001雙蓋盒frm
         MoveY = -(Heig_size) + (SL + SH + InsertSize) + Grip_Size
 		If PastLeft_Check.Checked = True Then MoveX = -(InsertSize) - Paper_Gap Else MoveX = -(Paper_Gap)
         '並數-第幾折=總套數/(幾折*並數)
-        Dim temp As Double
+        Dim paperSum As Double
         ' Sheets needed = order / boxes per sheet.
-        temp = AppraiseNumber / (Model_W * Model_H)
+        paperSum = AppraiseNumber / (Model_W * Model_H)
 
         ' Any remaining fraction rounds up to the next whole sheet, e.g. 1000 / (3 * 2) = 166.7
         ' gives 167.
-        If temp * 10 Mod 10 <> 0 Then temp = Int(temp) + 1
+        If paperSum * 10 Mod 10 <> 0 Then paperSum = Int(paperSum) + 1
 
         ' Sheets are split into blocks of 500 and a remainder, e.g. 1234 shows 234 in LabPaper and
         ' 2 in labLin.
-        LabPaper.Text = Int(temp Mod 500)
-        If temp >= 500 Then
-            labLin.Text = (temp - Val(LabPaper.Text)) / 500 '亮數
+        LabPaper.Text = Int(paperSum Mod 500)
+        If paperSum >= 500 Then
+            labLin.Text = (paperSum - Val(LabPaper.Text)) / 500 '亮數
         Else
             labLin.Text = 0
         End If

@@ -43,7 +43,7 @@ Partial Public Class B001雙蓋盒frm
 	''' the labels.
 	''' </summary>
 	Public Sub 計算()
-		Dim Paper_Wh As Double
+		Dim paperSum As Double
 		
 		' Calls made before InitFlage is set do nothing.
 		If InitFlage = False Then Exit Sub
@@ -227,14 +227,14 @@ Partial Public Class B001雙蓋盒frm
 		
 		' Sheets = order quantity / layouts per sheet, and any fraction left adds a whole sheet:
 		' 1000/(3*4) = 83.33 → 84, and 83.04 → 84 too.
-		Paper_Wh = AppraiseNumber / (Model_W * Model_H)
-		If (Paper_Wh * 10 Mod 10 <> 0) Then
-			Paper_Wh = Int(Paper_Wh) + 1
+		paperSum = AppraiseNumber / (Model_W * Model_H)
+		If (paperSum * 10 Mod 10 <> 0) Then
+			paperSum = Int(paperSum) + 1
 		End If
 		' Splits the sheet count into blocks of 500 and the rest: 1234 gives 234 here and 2 below.
-		LabPaper.Text = Int(Paper_Wh Mod 500) ' 單數
-		If Paper_Wh >= 500 Then
-			labLin.Text = (Paper_Wh - Val(LabPaper.Text)) / 500
+		LabPaper.Text = Int(paperSum Mod 500) ' 單數
+		If paperSum >= 500 Then
+			labLin.Text = (paperSum - Val(LabPaper.Text)) / 500
 		Else
 			labLin.Text = 0
 		End If

@@ -300,7 +300,7 @@ Public Class B009袖套frm
 
     Sub 計算()
         Dim dP As Single
-        Dim CC As Double
+        Dim paperSum As Double
 
         If InitFlage = False Then Exit Sub
         ' Inputs are in mm and divided by 10, so all sizes here are in cm.
@@ -382,15 +382,15 @@ Public Class B009袖套frm
         End Select
 
         '用打样数量除以模切数得出所需用纸数，结果给用纸数标签
-        CC = AppraiseNumber / (Model_W * Model_H)
-        If CC * 10 Mod 10 <> 0 Then
-            CC = Int(CC) + 1
+        paperSum = AppraiseNumber / (Model_W * Model_H)
+        If paperSum * 10 Mod 10 <> 0 Then
+            paperSum = Int(paperSum) + 1
         End If
 
         ' The count is split into lots of 500: 1167 gives 167 here and 2 in labLin.
-        labPaper.Text = Int(CC Mod 500)
-        If CC >= 500 Then
-            labLin.Text = (CC - Val(labPaper.Text)) / 500
+        labPaper.Text = Int(paperSum Mod 500)
+        If paperSum >= 500 Then
+            labLin.Text = (paperSum - Val(labPaper.Text)) / 500
         Else
             labLin.Text = 0
         End If

@@ -387,19 +387,19 @@ Partial Public Class B010袖套frm
         End Select
 
 
-        Dim Values As Double
-        Values = AppraiseNumber / (Model_W * Model_H)
+        Dim paperSum As Double
+        paperSum = AppraiseNumber / (Model_W * Model_H)
 
         ' Any fraction rounds up to a whole sheet, e.g. 1000 / 6 gives 166.7 and then 167.
-        If Values * 10 Mod 10 <> 0 Then
-            Values = Int(Values) + 1 '20090104
+        If paperSum * 10 Mod 10 <> 0 Then
+            paperSum = Int(paperSum) + 1 '20090104
         End If
 
         ' Sheets left over after whole reams of 500, e.g. 1167 gives 167 here and 2 in labLin.
-        labPaper.Text = Int(Values Mod 500)
+        labPaper.Text = Int(paperSum Mod 500)
 
-        If Values >= 500 Then
-            labLin.Text = (Values - Val(labPaper.Text)) / 500
+        If paperSum >= 500 Then
+            labLin.Text = (paperSum - Val(labPaper.Text)) / 500
         Else
             labLin.Text = 0
         End If

@@ -223,20 +223,20 @@ Public Class 開窗蓋盒frm
                 LabPaperWd.Text = 公分轉台寸(Wid_Size, 3)
                 LabPaperHd.Text = 公分轉台寸(Heig_size, 3)
         End Select
-        Dim PrintTable As Double
+        Dim paperSum As Double
         ' Any fraction of the count rounds up to a whole sheet. For example, 1000 pieces at 6 per
         ' sheet give 166.67, which becomes 167.
-        PrintTable = AppraiseNumber / (Model_W * Model_H)
-        If PrintTable * 10 Mod 10 <> 0 Then
-            PrintTable = Int(PrintTable) + 1
+        paperSum = AppraiseNumber / (Model_W * Model_H)
+        If paperSum * 10 Mod 10 <> 0 Then
+            paperSum = Int(paperSum) + 1
         End If
 
         ' labPaper shows the sheets left over after whole lots of 500, and labLin shows the number
         ' of those lots. For example, 1250 sheets give 250 and 2.
-        labPaper.Text = Int(PrintTable Mod 500)
-        If PrintTable >= 500 Then
+        labPaper.Text = Int(paperSum Mod 500)
+        If paperSum >= 500 Then
 
-            labLin.Text = (PrintTable - (Val(labPaper.Text))) / 500
+            labLin.Text = (paperSum - (Val(labPaper.Text))) / 500
         Else
             labLin.Text = 0
         End If
