@@ -541,43 +541,25 @@ Module mod_Module1
     ''' </summary>
     Sub DrawLineArta1(ByRef x As Single, ByRef y As Single, ByRef S As Single)
         Dim Gcv1(10), Gcv2(10) As Single
-        Dim px, Py, tX, tY As Single
         ' Zitem is an Object, so the arithmetic on it is late-bound.
         Dim Zitem As Object
         Zitem = 0.5
         If S = 0 Then  '向下
-            px = x
-            Py = y - Zitem
-            tX = px
-            tY = Py - 0.5
-
             Gcv1(1) = x
             Gcv2(1) = y - Zitem
             Gcv1(2) = Gcv1(1)
             Gcv2(2) = Gcv2(1) - 0.5
         ElseIf S = 1 Then  '向左
-            px = x - Zitem
-            Py = y
-            tX = px - 0.5
-            tY = Py
             Gcv1(1) = x - Zitem
             Gcv2(1) = y
             Gcv1(2) = Gcv1(1) - 0.5
             Gcv2(2) = Gcv2(1)
         ElseIf S = 2 Then  '向右
-            px = x + Zitem
-            Py = y
-            tX = px + 0.5
-            tY = Py
             Gcv1(1) = x + Zitem
             Gcv2(1) = y
             Gcv1(2) = Gcv1(1) + 0.5
             Gcv2(2) = Gcv2(1)
         ElseIf S = 3 Then  '向上
-            px = x
-            Py = y + Zitem
-            tX = px
-            tY = Py + 0.5
             Gcv1(1) = x
             Gcv2(1) = y + Zitem
             Gcv1(2) = Gcv1(1)
