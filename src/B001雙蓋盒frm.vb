@@ -1,5 +1,3 @@
-Imports System.Threading
-
 Partial Public Class B001雙蓋盒frm
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,3 @@
-Imports System.Drawing.Imaging.ImageAttributes
-Imports System.Drawing.Imaging
-
 Partial Public Class B001雙蓋盒frm
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,3 @@
-Imports System.Globalization
 Public Class B005上掀式黏貼盒frm
     Private BX(30) As Single, BY(30) As Single, Ax(30) As Single, Ay(30) As Single
     Private CX(50) As Single, CY(50) As Single

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Partial Public Class B010袖套frm
     Inherits System.Windows.Forms.Form
 
