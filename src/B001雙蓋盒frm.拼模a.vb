@@ -25,15 +25,11 @@ Partial Public Class B001雙蓋盒frm
         Dim H_Index As Integer
 
         Dim L_MoveSize As Double
-        Dim H_MoveSize As Double
 
         Dim W_Distance As Double
         Dim H_Distance As Double
 
         Dim Temp As Object
-
-        H_MoveSize = 0
-        H_Distance = 0
 
         ' Column pitch. With SH=20, SW=50, InsertSize=15 and Gap_W=3, each copy sits
         ' (20+50)*2+15+3 = 158 units right of the previous one.
@@ -116,19 +112,16 @@ Partial Public Class B001雙蓋盒frm
         Dim L_Index As Integer
         Dim N_Index As Integer
         Dim H_MoveSize As Double
-        Dim L_MoveSize As Double
         Dim H_Distance As Double
         Dim W_Distance As Double
         Dim Temp As Object
         Dim RotateValue As Single
 
         H_MoveSize = 0
-        L_MoveSize = 0
 
         W_Distance = (SH + SW) * 2 + InsertSize + Gap_W
         H_Distance = (SH + InsertSize) * 2 + SL + Gap_H - UseCommon_distance
         Temp = VB.CreateObject(" CorelDRAW.Shape", "")
-        H_MoveSize = 0
 
         For L_Index = 1 To Model_W - 1
             Temp = mod_Module1.Draw.ActiveLayer.Shapes("Dstr_BoxTM_Line").Duplicate '尺寸台紙的印版
