@@ -96,7 +96,7 @@ Public Class B009袖套frm
     End Sub
 
     Sub SetNewPage()
-        draw.Unit = 4   'cdrMillimeter
+        draw.Unit = 4   'cdrCentimeter: sizes here are in cm
 
         doc1 = draw.CreateDocument
         doc1.Unit = 4
